@@ -1,0 +1,4 @@
+Partial Public Class frmQSelection
+    Inherits System.Windows.Forms.Form
+
+End Class

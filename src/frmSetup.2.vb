@@ -1,0 +1,5 @@
+Partial Public Class frmSetup
+    Inherits System.Windows.Forms.Form
+
+
+End Class
