@@ -35,6 +35,9 @@ Partial Public Class MainScreen
 
         End Select
     End Sub
+    ''' <summary>The animation timer is never started; its ticks have nothing to do.</summary>
+    Private Sub tmr_Animation_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
     ''' <summary>
     ''' End stops the whole process here. Closing this window also tears down every form opened with
     ''' Show.

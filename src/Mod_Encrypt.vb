@@ -6,7 +6,7 @@ Module Mod_Encrypt '×Ö·û´®¼Ó½âÃÜģ¿é
     '********************************************************
     '¹¦ÄÜ£º×Ö·û´®¼Ó´ÖºÍ½â¶ÁÖ÷º¯Êý .
     '********************************************************
-    Public Function Enc_Dec_String(ByVal strMessage As String, ByVal blnEncrypt As Boolean) As String
+    Public Function Enc_Dec_String(ByVal strMessage As String, Optional ByVal blnEncrypt As Boolean = False) As String
         If blnEncrypt = True Then
             EncryptFlag = True
         Else

@@ -30,9 +30,9 @@
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
-        Me.btnShow = New Boot.UI.VistaButton(Me.components)
+        Me.btnShow = New VistaButton(Me.components)
         Me.pnlSecond = New System.Windows.Forms.Panel()
-        Me.SaveButton = New Boot.UI.VistaButton(Me.components)
+        Me.SaveButton = New VistaButton(Me.components)
         Me.lblSecondNext = New System.Windows.Forms.LinkLabel()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -315,7 +315,7 @@
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
-    Friend WithEvents btnShow As Boot.UI.VistaButton
+    Friend WithEvents btnShow As VistaButton
     Friend WithEvents pnlSecond As System.Windows.Forms.Panel
     Friend WithEvents lblSecondNext As System.Windows.Forms.LinkLabel
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -323,7 +323,7 @@
     Friend WithEvents pnlControls As System.Windows.Forms.Panel
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
-    Friend WithEvents SaveButton As Boot.UI.VistaButton
+    Friend WithEvents SaveButton As VistaButton
     Friend WithEvents TopicComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
 End Class

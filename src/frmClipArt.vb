@@ -7,7 +7,7 @@ Partial Public Class frmClipArt
     Dim files As New ArrayList
     Dim images As New ArrayList
 
-    Friend myRTF As Gios.Word.RichTextBoxEx
+    Friend myRTF As RichTextBoxEx
 
 #End Region
 

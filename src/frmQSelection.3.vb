@@ -149,7 +149,7 @@ ANo:
         Dim PriorityNos() As String
         PriorityNos = QPriority.Split(",")
 
-        myQuestions = QuestionsClass.GetQuestions_New(Convert.ToInt32(MediumComboBox.SelectedValue), Convert.ToInt32(StandardComboBox.SelectedValue), SubjectsList, "")
+        myQuestions = QuestionsClass.GetQuestions_New(Convert.ToInt32(MediumComboBox.SelectedValue), Convert.ToInt32(StandardComboBox.SelectedValue), SubjectsList, New String() {""})
 
         ' FillControls selects on this column, so it must be filled before any page is drawn.
         myQuestions.Columns.Add("Page", GetType(Integer))

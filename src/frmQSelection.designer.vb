@@ -27,15 +27,15 @@ Partial Class frmQSelection
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents MediumComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
-    Friend WithEvents btnSearch As BootControls.VistaButton
+    Friend WithEvents btnSearch As VistaButton
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents txtNoSection As System.Windows.Forms.TextBox
     Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
-    Friend WithEvents btnStart As BootControls.VistaButton
+    Friend WithEvents btnStart As VistaButton
     Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As FSBUTTON.SkinButton
+    Friend WithEvents Button1 As SkinButton
     Friend WithEvents ContextMenu2 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents mnuAddGroup As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuDeleteGroup As System.Windows.Forms.ToolStripMenuItem
@@ -51,31 +51,31 @@ Partial Class frmQSelection
     Friend WithEvents SimpleTabPage1 As Boot.UI.SimpleTabPage
     Friend WithEvents SimpleTabPage2 As Boot.UI.SimpleTabPage
     Friend WithEvents SimpleTabPage3 As Boot.UI.SimpleTabPage
-    Friend WithEvents RTB_34 As FSButton.SkinButton
-    Friend WithEvents RTB_28 As FSButton.SkinButton
-    Friend WithEvents RTB_21 As FSButton.SkinButton
-    Friend WithEvents RTB_20 As FSButton.SkinButton
-    Friend WithEvents RTB_19 As FSButton.SkinButton
-    Friend WithEvents RTB_18 As FSButton.SkinButton
-    Friend WithEvents RTB_16 As FSButton.SkinButton
-    Friend WithEvents RTB_15 As FSButton.SkinButton
-    Friend WithEvents RTB_13 As FSButton.SkinButton
-    Friend WithEvents RTB_14 As FSButton.SkinButton
-    Friend WithEvents RTB_12 As FSButton.SkinButton
-    Friend WithEvents RTB_11 As FSButton.SkinButton
-    Friend WithEvents RTB_35 As FSButton.SkinButton
+    Friend WithEvents RTB_34 As SkinButton
+    Friend WithEvents RTB_28 As SkinButton
+    Friend WithEvents RTB_21 As SkinButton
+    Friend WithEvents RTB_20 As SkinButton
+    Friend WithEvents RTB_19 As SkinButton
+    Friend WithEvents RTB_18 As SkinButton
+    Friend WithEvents RTB_16 As SkinButton
+    Friend WithEvents RTB_15 As SkinButton
+    Friend WithEvents RTB_13 As SkinButton
+    Friend WithEvents RTB_14 As SkinButton
+    Friend WithEvents RTB_12 As SkinButton
+    Friend WithEvents RTB_11 As SkinButton
+    Friend WithEvents RTB_35 As SkinButton
     Friend WithEvents cmbFontSize As System.Windows.Forms.ComboBox
     Friend WithEvents cmbFontName As System.Windows.Forms.ComboBox
-    Friend WithEvents RTB_27 As FSButton.SkinButton
-    Friend WithEvents RTB_26 As FSButton.SkinButton
-    Friend WithEvents RTB_24 As FSButton.SkinButton
-    Friend WithEvents RTB_25 As FSButton.SkinButton
-    Friend WithEvents RTB_23 As FSButton.SkinButton
-    Friend WithEvents RTB_22 As FSButton.SkinButton
-    Friend WithEvents RTB_33 As FSButton.SkinButton
-    Friend WithEvents RTB_30 As FSButton.SkinButton
-    Friend WithEvents RTB_31 As FSButton.SkinButton
-    Friend WithEvents RTB_29 As FSButton.SkinButton
+    Friend WithEvents RTB_27 As SkinButton
+    Friend WithEvents RTB_26 As SkinButton
+    Friend WithEvents RTB_24 As SkinButton
+    Friend WithEvents RTB_25 As SkinButton
+    Friend WithEvents RTB_23 As SkinButton
+    Friend WithEvents RTB_22 As SkinButton
+    Friend WithEvents RTB_33 As SkinButton
+    Friend WithEvents RTB_30 As SkinButton
+    Friend WithEvents RTB_31 As SkinButton
+    Friend WithEvents RTB_29 As SkinButton
     Friend WithEvents OFD As System.Windows.Forms.OpenFileDialog
     Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
@@ -88,8 +88,8 @@ Partial Class frmQSelection
     Friend WithEvents llblExport As System.Windows.Forms.LinkLabel
     Friend WithEvents pbQuestion As SPB.SmoothProgressBar
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents optManual As FSBUTTON.SkinRadioButton
-    Friend WithEvents optAuto As FSBUTTON.SkinRadioButton
+    Friend WithEvents optManual As Boot.UI.SkinRadioButton
+    Friend WithEvents optAuto As Boot.UI.SkinRadioButton
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents Menu1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TimeTextBox As System.Windows.Forms.TextBox
@@ -132,8 +132,8 @@ Partial Class frmQSelection
     Friend WithEvents TopicComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents TotalMarksTextBox As System.Windows.Forms.TextBox
     Friend WithEvents Label18 As System.Windows.Forms.Label
-    Friend WithEvents PreviewButton As BootControls.VistaButton
-    Friend WithEvents SaveButton As BootControls.VistaButton
+    Friend WithEvents PreviewButton As VistaButton
+    Friend WithEvents SaveButton As VistaButton
     Friend WithEvents Label19 As System.Windows.Forms.Label
     Friend WithEvents SaveNameTextBox As System.Windows.Forms.TextBox
     Friend WithEvents SaveNamesComboBox As System.Windows.Forms.ComboBox

@@ -175,10 +175,10 @@ Partial Public Class frmQSelectionAuto
                 ' Unfilled slots hold 0, and slot i is always still 0 here, so a draw of 0 is
                 ' always rejected. The returned values are therefore distinct and lie in
                 ' 1..NoofQuestions, which callers use as 1-based row indexes.
-                If GetRandomNos(kk) = num Then Continue Do
+                If GetRandomNos.GetValue(kk) = num Then Continue Do
             Next
             If myDataSet.Tables(1).Select("QNo=" & num & "").Length > 0 Then Continue Do
-            GetRandomNos(i) = num
+            GetRandomNos.SetValue(num, i)
             i += 1
             ' Returns only once SelQuestions + 1 values have been accepted, so the caller must
             ' make sure that many candidates pass the checks above; otherwise the loop does not

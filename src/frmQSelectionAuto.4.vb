@@ -550,7 +550,7 @@ Partial Public Class frmQSelectionAuto
 
     Private Sub frmQSelection_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim dtMediums As DataTable = BL.Medium_MastClass.GetMediums
+        Dim dtMediums As DataTable = Medium_MastClass.GetMediums
 
         MediumComboBox.DataSource = dtMediums
         MediumComboBox.DisplayMember = "medium"
@@ -558,7 +558,7 @@ Partial Public Class frmQSelectionAuto
         ' Left unselected so Fill_DataGrid does nothing until the user chooses.
         MediumComboBox.SelectedIndex = -1
 
-        Dim dt As DataTable = BL.ExamTypes_MastClass.GetExamTypes
+        Dim dt As DataTable = ExamTypes_MastClass.GetExamTypes
         ExamNameComboBox.DataSource = dt
         ExamNameComboBox.DisplayMember = "examName"
         ExamNameComboBox.ValueMember = "id"

@@ -49,7 +49,7 @@ Partial Class frmQuestionEditor
     Friend WithEvents RTB_31 As SkinButton
     Friend WithEvents RTB_29 As SkinButton
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents RTB_32 As fsButton.SkinButton
+    Friend WithEvents RTB_32 As SkinButton
     Friend WithEvents cmbFontName As SkinComboBox
     Friend WithEvents cmbFontSize As SkinComboBox
     Friend WithEvents RTB_33 As SkinButton

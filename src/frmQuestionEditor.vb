@@ -65,8 +65,6 @@ Partial Public Class frmQuestionEditor
     ''' Rich edit paragraph-format messages built on WM_USER: &amp;H43D is &amp;H400 + 61 (get) and
     ''' &amp;H447 is &amp;H400 + 71 (set).
     ''' </summary>
-    Const EM_GETPARAFORMAT As Int32 = &H43D
-    Const EM_SETPARAFORMAT As Int32 = &H447
 
     ''' <summary>
     ''' Mask bit telling the control that the numbering field of PARAFORMAT2 holds a value to read
