@@ -44,7 +44,7 @@ Public Class SerialKeyForm
 
     Private Sub SerialKeyForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim VolumeSerial, ret As String
-        VolumeSerial = GetVolumeSerial(Environment.GetFolderPath(Environment.SpecialFolder.System).Substring(0, 1))
+        VolumeSerial = GetVolumeSerial((Environment.GetFolderPath(Environment.SpecialFolder.System) & "C").Substring(0, 1))
         ret = GetProductKeyByVolume(VolumeSerial)
         Me.ProductKeyTextBox.Text = ret
         Me.ProductKeyTextBox.Tag = VolumeSerial
