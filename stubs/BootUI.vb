@@ -47,7 +47,7 @@ Namespace Global.Boot.UI
 
         Public Sub New()
             m_Tabs = New TabCollection(Me)
-            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
+            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint Or ControlStyles.SupportsTransparentBackColor, True)
         End Sub
 
         Public ReadOnly Property Tabs As TabCollection
