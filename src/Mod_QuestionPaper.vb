@@ -61,7 +61,7 @@ Module Mod_QuestionPaper
         End Try
         If Environment.OSVersion.Platform = PlatformID.Unix Then
             Try
-                Process.Start("xdg-open", """" & DocPath & """")
+                Process.Start("xdg-open", """" & DocPath.Replace("\", "/") & """")
                 Exit Sub
             Catch ex As System.ComponentModel.Win32Exception
                 Problem = ex.Message

@@ -99,7 +99,7 @@ Module Mod_WordExport
         File.Delete(Application.StartupPath & "\Example1.doc")
         rd.SaveToFile(Application.StartupPath & "\Example1.doc")
 
-        System.Diagnostics.Process.Start(Application.StartupPath & "\Example1.doc")
+        Open_Document(Application.StartupPath & "\Example1.doc")
 
 
 

@@ -40,7 +40,7 @@ Public Class frmPreviousPapers
             sFileName = DataGridView1.Rows(e.RowIndex).Cells(5).Value.ToString
             ' For FileName "P12" this opens <startup folder>\Previous\P12.doc.
             If System.IO.File.Exists(Application.StartupPath + "\Previous\" + sFileName + ".doc") Then
-                Call Process.Start(Application.StartupPath + "\Previous\" + sFileName + ".doc")
+                Call Open_Document(Application.StartupPath + "\Previous\" + sFileName + ".doc")
             Else
                 Call MessageBox.Show("File not found", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If

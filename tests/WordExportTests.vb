@@ -71,11 +71,8 @@ Public Class WordExportTests
         Questions.Rows.Add(2, Ch1, T1, Objective, Rtf("Leaves are green because of"), "M")
         Questions.Rows.Add(3, Ch2, T2, Short1, Rtf("Why do birds fly"), "N")
         m_SchoolName = "Green Valley School"
-        Try
-            Prepare_ChapterQuestions("English", "IX", "Biology", "", "", "", Questions)
-        Catch ex As System.ComponentModel.Win32Exception
-            ' Opening the written file needs a program for .doc files (xdg-open finds none here).
-        End Try
+        ' The written file is then handed to xdg-open, which does nothing in the tests (.ci/test).
+        Prepare_ChapterQuestions("English", "IX", "Biology", "", "", "", Questions)
         Dim Text As String = File.ReadAllText(Path.Combine(Application.StartupPath, "Example1.doc"))
         AssertInOrder(Text, "Green Valley School", "English", "IX", "Subject: Biology",
             "Plants", "Leaves", "Short Answer", "1.", "What do leaves make", "Objective Type", "1.", "Leaves are green because of", "(          )",
