@@ -52,6 +52,10 @@ Partial Public Class MainScreen
         Renderer = New BaseRender
         toolStrip1.Renderer = Renderer
         Renderer.ToolStrip_Background(toolStrip1)
+        ' Backup, restore and import questions are reached only through these buttons, which the designer
+        ' hides; they are shown in one column in front of the picture.
+        BackUpButton.Visible = True : RestoreButton.Visible = True : ImportQuestionsButton.Visible = True
+        RestoreButton.Left = BackUpButton.Left : PictureBox1.SendToBack()
 
         Try
 

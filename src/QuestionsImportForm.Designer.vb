@@ -33,7 +33,7 @@ Partial Class QuestionsImportForm
         Me.btnShow = New QuestionBank.VistaButton(Me.components)
         Me.pnlSecond = New System.Windows.Forms.Panel
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar
-        Me.pnlControls = New System.Windows.Forms.FlowLayoutPanel
+        Me.pnlControls = New System.Windows.Forms.Panel
         Me.SaveButton = New QuestionBank.VistaButton(Me.components)
         Me.lblSecondNext = New System.Windows.Forms.LinkLabel
         Me.Label2 = New System.Windows.Forms.Label
@@ -377,7 +377,7 @@ Partial Class QuestionsImportForm
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents BrowseTextBox As System.Windows.Forms.TextBox
     Friend WithEvents BrowseButton As QuestionBank.VistaButton
-    Friend WithEvents pnlControls As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents pnlControls As System.Windows.Forms.Panel
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents TopicComboBox As System.Windows.Forms.ComboBox

@@ -53,6 +53,9 @@ Public Class QuestionsImportForm
         ' Row names ("rtf", "txt", "A" plus this id) restart from 1 because the panel was just
         ' cleared.
         myUniqueId = 1
+        ' The rows are the question files (n.rtf) in the chosen topic's folder, where the document's
+        ' questions are to be split.
+        FindFiles(Application.StartupPath + "\Info\" + MediumComboBox.Text + "\" + StandardComboBox.Text + "\" + SubjectComboBox.Text + "\" + ChapterComboBox.Text + "\" + TopicComboBox.Text)
         ' Question numbers handed out by SaveButton_Click start over with every import.
         m_Max_QuestionNo = New SortedList
         pnlControls.Visible = True
@@ -95,7 +98,8 @@ Public Class QuestionsImportForm
 
         If System.IO.Directory.Exists(myFilePath) = False Then Exit Sub
 
-        Dim FileNames() As String = System.IO.Directory.GetFiles(myFilePath)
+        ' Names are rebuilt as folder & "\" & name, the form this code parses (Mono joins with "/").
+        Dim FileNames() As String = Array.ConvertAll(System.IO.Directory.GetFiles(myFilePath), Function(f) myFilePath & "\" & IO.Path.GetFileName(f))
         m_QuestionOrder.Clear()
         For Each FileName As String In FileNames
             myFileName = FileName
@@ -412,7 +416,7 @@ Public Class QuestionsImportForm
         Dim myMaxQNo As Int16
         QNo = 0
 
-        Dim FileNames() As String = System.IO.Directory.GetFiles(Path, "*.rtf")
+        Dim FileNames() As String = Array.ConvertAll(System.IO.Directory.GetFiles(Path, "*.rtf"), Function(f) Path & "\" & IO.Path.GetFileName(f))
         For Each FileName As String In FileNames
             ' InStrRev is 1-based and Substring is 0-based, so this takes the text between the
             ' last "\" and the last dot. For example, "C:\Q\12.rtf" gives Substring(5, 2) = "12".
@@ -445,8 +449,9 @@ Public Class QuestionsImportForm
                     If System.IO.Directory.Exists(myPath) = False Then
                         System.IO.Directory.CreateDirectory(myPath)
                     End If
-                    ' A type not yet in m_Max_QuestionNo reads as 0, so the first question of each
-                    ' type in an import gets 0, then 1, and so on.
+                    ' The first question of each type in an import takes the next free number in
+                    ' its folder (1 in an empty one), the next ones follow on.
+                    If Not m_Max_QuestionNo.ContainsKey(ctrl.Tag.ToString) Then m_Max_QuestionNo(ctrl.Tag.ToString) = Get_QNo(myPath)
                     myQ = Convert.ToInt32(m_Max_QuestionNo(ctrl.Tag.ToString))
                     ' Walking from the check box, the control two steps on is the rich-text
                     ' question.

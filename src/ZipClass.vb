@@ -71,7 +71,7 @@ Public Class ZipClass
                 ' A file directly under sSourceDir becomes a bare name. Only such top-level
                 ' names can equal the skip list below, because nested files keep their folder
                 ' prefix.
-                sFile = aTemp.Replace(sSourceDir + "\", "")
+                sFile = aTemp.Replace(sSourceDir + Path.DirectorySeparatorChar, "")
 
                 'avoid some files
                 If Not ((sFile = "AxInterop.ShockwaveFlashObjects.dll") Or _
