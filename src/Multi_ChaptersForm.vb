@@ -71,7 +71,7 @@ Public Class Multi_ChaptersForm
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
         Dim ID As Integer
         If (Not IsDBNull(ChaptersDataGridView.CurrentRow.Cells(0).Value)) Then
-            ID = ChaptersDataGridView.CurrentRow.Cells(1).Value
+            If Not IsDBNull(ChaptersDataGridView.CurrentRow.Cells(1).Value) Then ID = ChaptersDataGridView.CurrentRow.Cells(1).Value
             ' An Id of zero or less means the row was never saved, so it is only removed from the
             ' grid.
             If (ID > 0) Then
