@@ -102,6 +102,7 @@ Partial Class frmQSelGroups
         Me.RTB_10.Size = New System.Drawing.Size(65, 23)
         Me.RTB_10.TabIndex = 6
         Me.RTB_10.Text = "Cancel"
+        Me.RTB_10.DialogResult = System.Windows.Forms.DialogResult.Cancel
         '
         'RTB_9
         '

@@ -89,15 +89,15 @@ Partial Public Class frmQSelection
     End Sub
 
     Private Sub mnuAddGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddGroup.Click
-        Dim MyDatagrid1 As DataGrid = DataGrid1
-        If IsDBNull(MyDatagrid1.Item(MyDatagrid1.CurrentRowIndex, 0)) Then
+        Dim MyDatagrid1 As DataGridView = DataGridView1
+        If IsDBNull(MyDatagrid1.CurrentRow.Cells(0).Value) Then
             Exit Sub
         End If
         Dim frm As New frmQSelGroups
         ' The dialog fills this same list through myGroups. Entries come back in key order, and
         ' the loop below runs once per group.
         Dim m_Temp As SortedList = New SortedList(10)
-        frm.txtSectionName.Text = CType(MyDatagrid1.Item(MyDatagrid1.CurrentRowIndex, 0), String)
+        frm.txtSectionName.Text = CType(MyDatagrid1.CurrentRow.Cells(0).Value, String)
         frm.myGroups = m_Temp
         frm.ShowDialog()
         Dim m_RowGroup As DictionaryEntry, Added As Boolean = False
@@ -106,22 +106,22 @@ Partial Public Class frmQSelection
             Dim MyRow As DataRow = myDataSet.Tables(0).NewRow
             ' The group row is named "Section | Group". This matches the keys that lblFirstNext
             ' builds from the context menu.
-            MyRow.Item(0) = MyDatagrid1.Item(MyDatagrid1.CurrentRowIndex, 0) & " | " & m_RowGroup.Value
+            MyRow.Item(0) = MyDatagrid1.CurrentRow.Cells(0).Value & " | " & m_RowGroup.Value
             MyRow.Item(1) = 0
             MyRow.Item(2) = 0
             MyRow.Item(3) = 0
             MyRow.Item(4) = 0
             ' Column 5 keeps the parent section name. mnuDeleteGroup finds the section's group
             ' rows through it.
-            MyRow.Item(5) = MyDatagrid1.Item(MyDatagrid1.CurrentRowIndex, 0)
-            MyRow.Item(6) = MyDatagrid1.Item(MyDatagrid1.CurrentRowIndex, 6)
+            MyRow.Item(5) = MyDatagrid1.CurrentRow.Cells(0).Value
+            MyRow.Item(6) = MyDatagrid1.CurrentRow.Cells(6).Value
             myDataSet.Tables(0).Rows.Add(MyRow)
 
             ' SubNames starts with one empty slot. The empty-string test below skips it when the
             ' section had no submenu yet.
             Dim SubNames(0) As String, SubString As Short = 0, MenuItem As MenuItem, GMItem As MenuItem, ISub As Short, Sub1 As String
             For ISub = 0 To ContextMenu1.MenuItems.Count - 1
-                If ContextMenu1.MenuItems(ISub).Text = MyDatagrid1.Item(MyDatagrid1.CurrentRowIndex, 0) Then
+                If ContextMenu1.MenuItems(ISub).Text = MyDatagrid1.CurrentRow.Cells(0).Value Then
                     For Each GMItem In ContextMenu1.MenuItems(ISub).MenuItems
                         ReDim Preserve SubNames(SubString)
                         SubNames(SubString) = GMItem.Text
@@ -134,7 +134,7 @@ Partial Public Class frmQSelection
                     Exit For
                 End If
             Next
-            MenuItem = New System.Windows.Forms.MenuItem(CType(MyDatagrid1.Item(MyDatagrid1.CurrentRowIndex, 0), String), New System.EventHandler(AddressOf MenuClick))
+            MenuItem = New System.Windows.Forms.MenuItem(CType(MyDatagrid1.CurrentRow.Cells(0).Value, String), New System.EventHandler(AddressOf MenuClick))
 
             For Each Sub1 In SubNames
                 If Sub1 <> "" Then
@@ -147,14 +147,14 @@ Partial Public Class frmQSelection
         Next
         ' The ungrouped section row is removed only after at least one group row has replaced it.
         ' Cancelling the dialog leaves the grid unchanged.
-        If Added Then myDataTable.Rows.RemoveAt(MyDatagrid1.CurrentRowIndex)
+        If Added Then myDataTable.Rows.RemoveAt(MyDatagrid1.CurrentRow.Index)
 
     End Sub
 
     Private Sub mnuDeleteGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeleteGroup.Click
         ' Single quotes are doubled so a section name containing an apostrophe does not break the
         ' filter expression.
-        Dim MyRow() As DataRow = myDataTable.Select("MainSection='" & Convert.ToString(DataGrid1.Item(DataGrid1.CurrentRowIndex, 5)).Replace("'", "''") & "'")
+        Dim MyRow() As DataRow = myDataTable.Select("MainSection='" & Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value).Replace("'", "''") & "'")
         ' One row left for this section means it is either the plain section or its last group.
         If MyRow.Length = 1 Then
             If MyRow(0).Item(0) = MyRow(0).Item(5) Then
@@ -175,7 +175,7 @@ Partial Public Class frmQSelection
 
         Else
             ' Other groups of the section remain, so only the current row goes.
-            myDataTable.Rows.RemoveAt(DataGrid1.CurrentRowIndex)
+            myDataTable.Rows.RemoveAt(DataGridView1.CurrentRow.Index)
         End If
 
     End Sub

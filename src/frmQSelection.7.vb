@@ -94,7 +94,7 @@ Partial Public Class frmQSelection
 
     ''' <summary>
     ''' Lists each distinct save name once, sorted, followed by "&lt;New&gt;". If the file does not
-    ''' exist, the combo box is left unchanged.
+    ''' exist, only "&lt;New&gt;" is added.
     ''' </summary>
     Private Sub FillSaveNames()
         Dim xmlSet As New DataSet
@@ -117,8 +117,8 @@ Partial Public Class frmQSelection
                 objEntry = objenum.Current
                 SaveNamesComboBox.Items.Add(objEntry.Value.ToString)
             Loop
-            SaveNamesComboBox.Items.Add("<New>")
         End If
+        SaveNamesComboBox.Items.Add("<New>")
     End Sub
 
     Private Sub SaveNamesComboBox_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveNamesComboBox.SelectionChangeCommitted

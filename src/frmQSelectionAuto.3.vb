@@ -115,7 +115,7 @@ Partial Public Class frmQSelectionAuto
 
                     ' A count of 0 also ends the whole run, not only this chapter.
                     If CnoofQ - 1 < 0 Then Exit Sub
-                    Dim RadInt() As Integer = GetRandomNos(dt.Rows.Count, CnoofQ - 1)
+                    Dim RadInt() As Integer = GetRandomNos(dt.Rows.Count, CnoofQ - 1, dt)
                     For Each ch As Integer In RadInt
                         ' The filter is built by concatenation, so QId must be numeric.
                         If myDataSet.Tables(1).Select("QNo=" & dt.Rows(ch - 1).Item("QId") & "").Length = 0 Then
@@ -132,7 +132,7 @@ Partial Public Class frmQSelectionAuto
                                 ' millisecond draw the same number. After five misses the clashing
                                 ' question is added anyway, and Tables(1) can then hold a QNo
                                 ' twice.
-                                Dim RadNo() As Integer = GetRandomNos(dt.Rows.Count, 0)
+                                Dim RadNo() As Integer = GetRandomNos(dt.Rows.Count, 0, dt)
                                 If myDataSet.Tables(1).Select("QNo=" & dt.Rows(RadNo(0) - 1).Item("QId") & "").Length = 0 Then
                                     Dim NewRow As DataRow = myDataSet.Tables(1).NewRow()
                                     NewRow("SectionName") = rw("SectionName")
@@ -159,7 +159,7 @@ Partial Public Class frmQSelectionAuto
         Next
         FileURL = ""
     End Sub
-    Private Function GetRandomNos(ByVal NoofQuestions As Integer, ByVal SelQuestions As Integer) As Integer()
+    Private Function GetRandomNos(ByVal NoofQuestions As Integer, ByVal SelQuestions As Integer, ByVal dt As DataTable) As Integer()
         GetRandomNos = Nothing
         ' Seeded from the current millisecond, so calls made within the same millisecond produce
         ' the same sequence.
@@ -177,7 +177,7 @@ Partial Public Class frmQSelectionAuto
                 ' 1..NoofQuestions, which callers use as 1-based row indexes.
                 If GetRandomNos.GetValue(kk) = num Then Continue Do
             Next
-            If myDataSet.Tables(1).Select("QNo=" & num & "").Length > 0 Then Continue Do
+            If myDataSet.Tables(1).Select("QNo=" & dt.Rows(num - 1).Item("QId") & "").Length > 0 Then Continue Do
             GetRandomNos.SetValue(num, i)
             i += 1
             ' Returns only once SelQuestions + 1 values have been accepted, so the caller must

@@ -450,14 +450,14 @@ Partial Public Class frmQSelectionAuto
 
     Private Sub mnuAddGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddGroup.Click
 
-        With DataGrid1
-            If IsDBNull(.Item(.CurrentRowIndex, 0)) Then Exit Sub
+        With DataGridView1
+            If IsDBNull(.CurrentRow.Cells(0).Value) Then Exit Sub
             Dim dtRow As DataRow
 
             Dim FrmGrp As New frmQSelGroups
             ' The dialog fills this list, and the groups come back ordered by key.
             Dim myGroup As New Collections.SortedList(10)
-            FrmGrp.txtSectionName.Text = .Item(.CurrentRowIndex, 0)
+            FrmGrp.txtSectionName.Text = .CurrentRow.Cells(0).Value
             FrmGrp.myGroups = myGroup
             FrmGrp.ShowDialog()
 
@@ -470,13 +470,13 @@ Partial Public Class frmQSelectionAuto
                 dtRow = myDataSet.Tables(0).NewRow
                 ' Each group becomes its own row named "parent | group". It keeps the parent in
                 ' MainSection and shares its Q_Order, so mnuDeleteGroup_Click can find it again.
-                dtRow(0) = .Item(.CurrentRowIndex, 0) & " | " & aDictionaryEntry.Value
+                dtRow(0) = .CurrentRow.Cells(0).Value & " | " & aDictionaryEntry.Value
                 dtRow(1) = 0
                 dtRow(2) = 0
                 dtRow(3) = 0
                 dtRow(4) = 0
-                dtRow(5) = .Item(.CurrentRowIndex, 0)
-                dtRow(6) = .Item(.CurrentRowIndex, 6)
+                dtRow(5) = .CurrentRow.Cells(0).Value
+                dtRow(6) = .CurrentRow.Cells(6).Value
                 myDataSet.Tables(0).Rows.Add(dtRow)
                 ' The array starts with one empty slot, so a parent with no sub-items still yields
                 ' an array. The empty-string check below skips that slot.
@@ -484,7 +484,7 @@ Partial Public Class frmQSelectionAuto
                 Dim j As Short
                 Dim i As Short
                 For i = 0 To ContextMenu1.MenuItems.Count - 1
-                    If ContextMenu1.MenuItems(i).Text = .Item(.CurrentRowIndex, 0) Then
+                    If ContextMenu1.MenuItems(i).Text = .CurrentRow.Cells(0).Value Then
                         j = 0
                         For Each itm As MenuItem In ContextMenu1.MenuItems(i).MenuItems
                             ReDim Preserve aStr(j)
@@ -498,7 +498,7 @@ Partial Public Class frmQSelectionAuto
                     End If
                 Next
 
-                Dim aMenuItem As New MenuItem(.Item(.CurrentRowIndex, 0), AddressOf MenuClick)
+                Dim aMenuItem As New MenuItem(.CurrentRow.Cells(0).Value, AddressOf MenuClick)
                 Dim afor As String
                 For Each afor In aStr
                     If afor <> "" Then aMenuItem.MenuItems.Add(afor, AddressOf MenuClick)
@@ -509,7 +509,7 @@ Partial Public Class frmQSelectionAuto
             ' The current row index still points at the parent here, because new rows were only
             ' appended.
             If [rem] Then
-                myDataTable.Rows.RemoveAt(.CurrentRowIndex)
+                myDataTable.Rows.RemoveAt(.CurrentRow.Index)
             End If
         End With
 
@@ -517,7 +517,7 @@ Partial Public Class frmQSelectionAuto
 
     Private Sub mnuDeleteGroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeleteGroup.Click
         ' Rows sharing MainSection are either the section itself or its groups.
-        Dim dtRowArray() As DataRow = myDataTable.Select("MainSection='" & Convert.ToString(DataGrid1(DataGrid1.CurrentRowIndex, 5)).Replace("'", "''") & "'")
+        Dim dtRowArray() As DataRow = myDataTable.Select("MainSection='" & Convert.ToString(DataGridView1.CurrentRow.Cells(5).Value).Replace("'", "''") & "'")
         If dtRowArray.Length = 1 Then
             ' A lone row whose name equals its MainSection is a plain section. Otherwise it is the
             ' last group left, and the parent section row is restored in its place.
@@ -535,7 +535,7 @@ Partial Public Class frmQSelectionAuto
                 dtRowArray(0).Delete()
             End If
         Else
-            myDataTable.Rows.RemoveAt(DataGrid1.CurrentRowIndex)
+            myDataTable.Rows.RemoveAt(DataGridView1.CurrentRow.Index)
         End If
     End Sub
 
