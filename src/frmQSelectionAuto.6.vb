@@ -46,9 +46,9 @@ Partial Public Class frmQSelectionAuto
             myForm.Standard = CInt(Me.StandardComboBox.SelectedValue)
             myForm.Subject = Subject
             myForm.FormLoad = True
-            ' Only the compulsory questions are passed on, e.g. 10 questions with 2 choices gives
-            ' 8.
-            myForm.TotalQuestions = totalQ - ChoiceQ
+            ' All the section's questions, choices included (10 with 2 choices gives 10): the paper lists
+            ' them all, and Check_Questions wants NoQ picked.
+            myForm.TotalQuestions = totalQ
             If Not IsDBNull(Me.DataGridView1.CurrentRow.Cells(13).Value) Then
                 If Me.DataGridView1.CurrentRow.Cells(13).Value <> "" Then
                     myForm.ReturnQuery = Me.DataGridView1.CurrentRow.Cells(13).Value.ToString
