@@ -16,6 +16,6 @@ Partial Class Viewer
 		components = New System.ComponentModel.Container
 	End Sub
 
-    Friend WithEvents ContextMenu1 As System.Windows.Forms.ContextMenu
+    Friend WithEvents ContextMenu1 As New System.Windows.Forms.ContextMenu
 
 End Class

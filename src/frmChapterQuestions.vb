@@ -70,6 +70,7 @@ Public Class frmChapterQuestions
             myQNo.Multiline = True
             myQNo.Size = New Size(48, 50)
             myQNo.ContextMenuStrip = ContextMenuStrip1
+            myQNo.ContextMenu = Nothing ' Mono gives every TextBox an edit menu that would show instead of ContextMenuStrip1
             pnlControls.Controls.Add(myQNo)
 
             myRichTextBox = New RichTextBoxEx
@@ -92,6 +93,7 @@ Public Class frmChapterQuestions
             myQNo.Height = myRichTextBox.Height
             AddHandler myQNo.KeyDown, AddressOf Control_KeyDown
             myY += myRichTextBox.Height + 1
+            myNo += 1
         Next
 
     End Sub
@@ -149,29 +151,29 @@ Public Class frmChapterQuestions
         ' a direct call to its handler. The order board, class, subject, chapter must hold,
         ' because each handler fills the next list.
         If L_Board <> "" Then
-            MediumComboBox.SelectedValue = L_Board
+            MediumComboBox.SelectedValue = CInt(L_Board)
             cmbBoard_SelectedIndexChanged(Nothing, Nothing)
         End If
 
         If L_Standard <> "" Then
-            StandardComboBox.SelectedValue = L_Standard
+            StandardComboBox.SelectedValue = CInt(L_Standard)
             cmbStandard_SelectedIndexChanged(Nothing, Nothing)
         End If
 
         If L_Subject <> "" Then
-            SubjectComboBox.SelectedValue = L_Subject
+            SubjectComboBox.SelectedValue = CInt(L_Subject)
             cmbSubject_SelectedIndexChanged(Nothing, Nothing)
         End If
         If L_Chapter <> "" Then
-            ChapterComboBox.SelectedValue = L_Chapter
+            ChapterComboBox.SelectedValue = CInt(L_Chapter)
             ChapterComboBox_SelectionChangeCommitted(Nothing, Nothing)
         End If
         If L_Topic <> "" Then
-            TopicComboBox.SelectedValue = L_Topic
+            TopicComboBox.SelectedValue = CInt(L_Topic)
         End If
 
         If L_QuestionType <> "" Then
-            QuestionTypeComboBox.SelectedValue = L_QuestionType
+            QuestionTypeComboBox.SelectedValue = CInt(L_QuestionType)
         End If
 
         ' Runs a search at once so the presets show results on opening.

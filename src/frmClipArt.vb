@@ -26,7 +26,7 @@ Partial Public Class frmClipArt
 
         ' Every file in the folder is listed whatever its type; a missing ClipArt folder makes
         ' GetFiles throw.
-        For Each myFile As String In Directory.GetFiles(System.Windows.Forms.Application.StartupPath & "\ClipArt")
+        For Each myFile As String In Directory.GetFiles(Path.Combine(System.Windows.Forms.Application.StartupPath, "ClipArt"))
             files.Add(myFile)
         Next
 

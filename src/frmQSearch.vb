@@ -67,6 +67,7 @@ End Sub
             ' Only number boxes carry this menu, so SourceControl in the Edit handler is always a
             ' TextBox created here.
             myQNo.ContextMenuStrip = ContextMenuStrip1
+            myQNo.ContextMenu = Nothing ' Mono gives every TextBox an edit menu that would show instead of ContextMenuStrip1
             pnlControls.Controls.Add(myQNo)
 
             myRichTextBox = New RichTextBoxEx
@@ -144,7 +145,7 @@ End Sub
         MediumComboBox.SelectedIndex = -1
 
         If L_Board <> "" Then
-            MediumComboBox.SelectedValue = L_Board
+            MediumComboBox.SelectedValue = CInt(L_Board)
             ' Setting SelectedValue in code does not raise SelectionChangeCommitted, so each
             ' handler is called directly to fill the next list. The order matters: a child's
             ' SelectedValue can only match once its parent's handler has loaded its list.
@@ -152,25 +153,25 @@ End Sub
         End If
 
         If L_Standard <> "" Then
-            StandardComboBox.SelectedValue = L_Standard
+            StandardComboBox.SelectedValue = CInt(L_Standard)
             cmbStandard_SelectedIndexChanged(Nothing, Nothing)
         End If
 
         If L_Subject <> "" Then
-            SubjectComboBox.SelectedValue = L_Subject
+            SubjectComboBox.SelectedValue = CInt(L_Subject)
             cmbSubject_SelectedIndexChanged(Nothing, Nothing)
         End If
 
         If L_Chapter <> "" Then
-            ChapterComboBox.SelectedValue = L_Chapter
+            ChapterComboBox.SelectedValue = CInt(L_Chapter)
             ChapterComboBox_SelectionChangeCommitted(Nothing, Nothing)
         End If
         If L_Topic <> "" Then
-            TopicComboBox.SelectedValue = L_Topic
+            TopicComboBox.SelectedValue = CInt(L_Topic)
         End If
 
         If L_QuestionType <> "" Then
-            QuestionTypeComboBox.SelectedValue = L_QuestionType
+            QuestionTypeComboBox.SelectedValue = CInt(L_QuestionType)
         End If
 
         ' Runs the search at once so the preset filters show results on opening.

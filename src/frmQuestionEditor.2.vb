@@ -59,30 +59,30 @@ Partial Public Class frmQuestionEditor
         ' be tested before the plain Ctrl branch for the same key. Ctrl+Shift+B reaches RTB_18
         ' only because it comes before the Ctrl+B branch. Letter keys are matched by Asc of the
         ' capital letter because key codes for A-Z equal those character codes.
-        If e.Control And e.KeyValue = Keys.Add Then
+        If e.Control And e.KeyCode = Keys.Add Then
             ' Ctrl with numpad plus raises the selection 10 pixels above the baseline, Ctrl with
             ' the main plus key lowers it 10, and Ctrl with minus returns it to the baseline.
             richTextBoxEx1.SelectionCharOffset = 10
 
-        ElseIf e.Control And e.KeyValue = Keys.Oemplus Then
+        ElseIf e.Control And e.KeyCode = Keys.Oemplus Then
             richTextBoxEx1.SelectionCharOffset = -10
 
-        ElseIf e.Control And e.KeyValue = Keys.OemMinus Then
+        ElseIf e.Control And e.KeyCode = Keys.OemMinus Then
             richTextBoxEx1.SelectionCharOffset = 0
 
-        ElseIf e.Control And e.KeyValue = Asc("L") Then
+        ElseIf e.Control And e.KeyCode = Asc("L") Then
             richTextBoxEx1.SelectionAlignment = HorizontalAlignment.Left
 
-        ElseIf e.Control And e.KeyValue = Asc("R") Then
+        ElseIf e.Control And e.KeyCode = Asc("R") Then
             richTextBoxEx1.SelectionAlignment = HorizontalAlignment.Right
 
-        ElseIf e.Control And e.KeyValue = Asc("E") Then
+        ElseIf e.Control And e.KeyCode = Asc("E") Then
             richTextBoxEx1.SelectionAlignment = HorizontalAlignment.Center
 
-        ElseIf e.Control And e.KeyValue = Asc("D") Then
+        ElseIf e.Control And e.KeyCode = Asc("D") Then
             RTB_22_Click(sender, e)
 
-        ElseIf e.Control And e.KeyValue = Keys.OemOpenBrackets Then
+        ElseIf e.Control And e.KeyCode = Keys.OemOpenBrackets Then
 
             ' The change is applied only while the size is above 1, so a size of 1 or less is left
             ' as it is.
@@ -90,67 +90,67 @@ Partial Public Class frmQuestionEditor
                 richTextBoxEx1.SetSelectionSize(richTextBoxEx1.SelectionFont.Size - 1)
             End If
 
-        ElseIf e.Control And e.KeyValue = Keys.OemCloseBrackets Then
+        ElseIf e.Control And e.KeyCode = Keys.OemCloseBrackets Then
             If richTextBoxEx1.SelectionFont.Size > 1 Then
                 richTextBoxEx1.SetSelectionSize(richTextBoxEx1.SelectionFont.Size + 1)
             End If
 
-        ElseIf e.Control And e.KeyValue = Asc("F") Then
+        ElseIf e.Control And e.KeyCode = Asc("F") Then
             ' Ctrl+F starts the equation editor from the Equation folder under the startup path.
             System.Diagnostics.Process.Start(Application.StartupPath + "\Equation\" + "EQNEDT32.exe")
 
-        ElseIf e.Control And e.Shift And e.KeyValue = Asc("B") Then
+        ElseIf e.Control And e.Shift And e.KeyCode = Asc("B") Then
             RTB_18_Click(sender, e)
 
-        ElseIf e.Control And e.Shift And e.KeyValue = Asc("A") Then
+        ElseIf e.Control And e.Shift And e.KeyCode = Asc("A") Then
 
             ' Replacing SelectedText keeps the caret on the edited range. Case changes affect only
             ' the selection.
             Me.richTextBoxEx1.SelectedText = Me.richTextBoxEx1.SelectedText.ToUpper
 
-        ElseIf e.Control And e.Shift And e.KeyValue = Asc("S") Then
+        ElseIf e.Control And e.Shift And e.KeyCode = Asc("S") Then
             Me.richTextBoxEx1.SelectedText = Me.richTextBoxEx1.SelectedText.ToLower
 
-        ElseIf e.Control And e.Shift And e.KeyValue = Asc("P") Then
+        ElseIf e.Control And e.Shift And e.KeyCode = Asc("P") Then
             Me.richTextBoxEx1.SelectedText = StrConv(Me.richTextBoxEx1.SelectedText, VbStrConv.ProperCase)
 
 
-        ElseIf e.Control And e.Shift And e.KeyValue = Keys.Oemcomma Then
+        ElseIf e.Control And e.Shift And e.KeyCode = Keys.Oemcomma Then
             ' Ctrl+Shift+comma and Ctrl+period step the size by 2. The bracket keys step it by 1.
             If richTextBoxEx1.SelectionFont.Size > 1 Then
                 richTextBoxEx1.SetSelectionSize(richTextBoxEx1.SelectionFont.Size - 2)
             End If
 
-        ElseIf e.Control And e.KeyValue = Keys.OemPeriod Then
+        ElseIf e.Control And e.KeyCode = Keys.OemPeriod Then
             If richTextBoxEx1.SelectionFont.Size > 1 Then
                 richTextBoxEx1.SetSelectionSize(richTextBoxEx1.SelectionFont.Size + 2)
             End If
 
-        ElseIf e.Control And e.KeyValue = Asc("Q") Then
+        ElseIf e.Control And e.KeyCode = Asc("Q") Then
             RTB_29_Click(sender, e)
 
 
-        ElseIf e.Control And e.KeyValue = Asc("O") Then
+        ElseIf e.Control And e.KeyCode = Asc("O") Then
             RTB_30_Click(sender, e)
 
-        ElseIf e.Control And e.KeyValue = Asc("M") Then
+        ElseIf e.Control And e.KeyCode = Asc("M") Then
             RTB_31_Click(sender, e)
 
-        ElseIf e.Control And e.KeyValue = Asc("B") Then
+        ElseIf e.Control And e.KeyCode = Asc("B") Then
             If richTextBoxEx1.SelectionFont.Bold Then
                 richTextBoxEx1.SetSelectionBold(False)
             Else
                 richTextBoxEx1.SetSelectionBold(True)
             End If
 
-        ElseIf e.Control And e.KeyValue = Asc("I") Then
+        ElseIf e.Control And e.KeyCode = Asc("I") Then
             If richTextBoxEx1.SelectionFont.Italic Then
                 richTextBoxEx1.SetSelectionItalic(False)
             Else
                 richTextBoxEx1.SetSelectionItalic(True)
             End If
 
-        ElseIf e.Control And e.KeyValue = Asc("U") Then
+        ElseIf e.Control And e.KeyCode = Asc("U") Then
             If richTextBoxEx1.SelectionFont.Underline Then
                 richTextBoxEx1.SetSelectionUnderlined(False)
             Else

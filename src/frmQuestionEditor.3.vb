@@ -165,10 +165,10 @@ Partial Public Class frmQuestionEditor
             ChapterComboBox.SelectedValue = myQuestion.ChapterId
             cmbChapter_SelectedIndexChanged(Nothing, Nothing)
             TopicComboBox.SelectedValue = myQuestion.TopicId
-            ' This calls the question-type handler in this file while QuestionTypeComboBox still
-            ' holds the previous type, because QTypeId is assigned only on the next line.
-            cmbTopic_SelectedIndexChanged(Nothing, Nothing)
             QuestionTypeComboBox.SelectedValue = myQuestion.QTypeId
+            ' This calls the question-type handler in this file with QTypeId already chosen, so it
+            ' shows that type's panel and loads its numbers (an empty choice would ask for a new type).
+            cmbTopic_SelectedIndexChanged(Nothing, Nothing)
             QuestionPriorityComboBox.SelectedValue = myQuestion.QPriorityId
             ' Here the box receives the stored question number, while Find_Question and
             ' txtQNo_Leave read the box as a row position.

@@ -76,9 +76,11 @@ Partial Public Class frmQuestionEditor
 
     Private Sub RTB_4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB_4.Click
         ' Printing happens only if the preview dialog is closed with OK.
+        Dim controller As PrintController = PrintDocument1.PrintController ' Mono's preview leaves its own in its place
         If PrintPreviewDialog1.ShowDialog = DialogResult.OK Then
             PrintDocument1.Print()
         End If
+        PrintDocument1.PrintController = controller
 
     End Sub
 
