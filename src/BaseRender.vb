@@ -24,18 +24,17 @@ Public Class BaseRender
     End Sub
 
     Protected Overrides Sub OnRenderButtonBackground(ByVal e As ToolStripItemRenderEventArgs)
-        If e.Item.Selected OrElse e.Item.Pressed Then
-            MyBase.OnRenderButtonBackground(e)
-        Else
-            FillGradient(e.Graphics, e.ToolStrip, e.Item.Bounds.Location, New Rectangle(Point.Empty, e.Item.Size))
-        End If
+        If Not FillItem(e) Then MyBase.OnRenderButtonBackground(e)
     End Sub
 
     Protected Overrides Sub OnRenderDropDownButtonBackground(ByVal e As ToolStripItemRenderEventArgs)
-        If e.Item.Selected OrElse e.Item.Pressed Then
-            MyBase.OnRenderDropDownButtonBackground(e)
-        Else
-            FillGradient(e.Graphics, e.ToolStrip, e.Item.Bounds.Location, New Rectangle(Point.Empty, e.Item.Size))
-        End If
+        If Not FillItem(e) Then MyBase.OnRenderDropDownButtonBackground(e)
     End Sub
+
+    ''' <summary>Gives an item at rest the strip's gradient; False for one under the mouse or pressed, which keeps the usual highlight.</summary>
+    Private Shared Function FillItem(ByVal e As ToolStripItemRenderEventArgs) As Boolean
+        If e.Item.Selected OrElse e.Item.Pressed Then Return False
+        FillGradient(e.Graphics, e.ToolStrip, e.Item.Bounds.Location, New Rectangle(Point.Empty, e.Item.Size))
+        Return True
+    End Function
 End Class
