@@ -232,7 +232,12 @@ Public Class EditorTests
         Dim e As frmQuestionEditor = Editor()
         e.FirstButton.PerformClick()
         Dim controller As Printing.PrintController = e.PrintDocument1.PrintController
-        Assert.Equal(1, Answering(AddressOf e.RTB_4.PerformClick, answer:=Sub(f) CType(f, PrintPreviewDialog).PrintPreviewControl.Refresh()))
+        ' With no printer installed the preview first reports the error, then opens anyway.
+        Dim previewed As Boolean = False
+        Answering(AddressOf e.RTB_4.PerformClick, answer:=Sub(f)
+                                                             If TypeOf f Is PrintPreviewDialog Then CType(f, PrintPreviewDialog).PrintPreviewControl.Refresh() : previewed = True
+                                                         End Sub)
+        Assert.True(previewed)
         Assert.Same(controller, e.PrintDocument1.PrintController)
         e.Dispose()
     End Sub
