@@ -7,25 +7,15 @@ Imports System.Reflection
 ''' </summary>
 Public Class EditorTests
 
-    Private Shared ReadOnly Ids As New Dictionary(Of String, Integer)
+    Private Shared ReadOnly Ids As Dictionary(Of String, Integer) = Classification("Editor Tests", "Std 9", "PHYSICS", "Light", "Mirrors")
 
     ''' <summary>Medium "Editor Tests" / Std 9 / PHYSICS / Light / Mirrors with three objective questions.</summary>
     Shared Sub New()
-        Medium_MastClass.Insert(New Medium_MastClass_Properties With {.Medium = "Editor Tests"})
-        Ids("m") = Medium_MastClass.GetMediums().Select("medium='Editor Tests'")(0)("id")
-        Class_MastClass.Insert(New Class_MastClass_Properties With {.ClassName = "Std 9", .MediumId = Ids("m")})
-        Ids("c") = Class_MastClass.GetClasses(Ids("m")).Rows(0)("id")
-        Subject_MastClass.Insert(New Subject_MastClass_Properties With {.SubjectName = "PHYSICS", .ClassId = Ids("c"), .MediumId = Ids("m")})
-        Ids("s") = Subject_MastClass.GetSubjects(Ids("m"), Ids("c")).Rows(0)("id")
-        Chapter_MastClass.Insert(New Chapter_MastClass_Properties With {.ChapterName = "Light", .SubjectId = Ids("s"), .ClassId = Ids("c"), .MediumId = Ids("m")})
-        Ids("ch") = Chapter_MastClass.GetChapters(Ids("m"), Ids("c"), Ids("s")).Rows(0)("id")
-        Lesson_MastClass.Insert(New Lesson_MastClass_Properties With {.LessonName = "Mirrors", .ChapterId = Ids("ch"), .SubjectId = Ids("s"), .ClassId = Ids("c"), .MediumId = Ids("m")})
-        Ids("l") = Lesson_MastClass.GetLessons(Ids("m"), Ids("c"), Ids("s"), Ids("ch")).Rows(0)("id")
-        Ids("t") = QuestionTypesClass.GetQuestionTypes(Ids("m"), "PHYSICS").Select("AnswerType='M'")(0)("id")
-        If QuestionsClass.GetQuestionNos(Ids("m"), Ids("c"), Ids("s"), Ids("ch"), Ids("l"), Ids("t")).Rows.Count > 0 Then Exit Sub
+        Ids("t") = QuestionTypesClass.GetQuestionTypes(Ids("M"), "PHYSICS").Select("AnswerType='M'")(0)("id")
+        If QuestionsClass.GetQuestionNos(Ids("M"), Ids("C"), Ids("S"), Ids("Ch"), Ids("Mirrors"), Ids("t")).Rows.Count > 0 Then Exit Sub
         For Each text As String In {"What does a plane mirror form?", "Which mirror is used in a torch?", "What is the focal length of a plane mirror?"}
             QuestionsClass.Insert(New QuestionsClass_Properties With {.Question = "{\rtf1\ansi " & text & "\par}", .A = "{\rtf1\ansi Option A of " & text & "}", .B = "", .C = "", .D = "", .Answer = "B",
-                .QTypeId = Ids("t"), .MediumId = Ids("m"), .ClassId = Ids("c"), .SubjectId = Ids("s"), .ChapterId = Ids("ch"), .TopicId = Ids("l"), .QPriorityId = 1, .QNo = 0})
+                .QTypeId = Ids("t"), .MediumId = Ids("M"), .ClassId = Ids("C"), .SubjectId = Ids("S"), .ChapterId = Ids("Ch"), .TopicId = Ids("Mirrors"), .QPriorityId = 1, .QNo = 0})
         Next
     End Sub
 
@@ -188,8 +178,8 @@ Public Class EditorTests
         e.richTextBoxEx1.Text = "Changed"
         Assert.Equal(1, Answering(AddressOf e.SaveButton.PerformClick))
         Assert.Equal(1, Answering(AddressOf e.DeleteButton.PerformClick))
-        Assert.Equal(3, QuestionsClass.GetQuestionNos(Ids("m"), Ids("c"), Ids("s"), Ids("ch"), Ids("l"), Ids("t")).Rows.Count)
-        Assert.StartsWith("{\rtf1\ansi What does", QuestionsClass.GetQuestionByQNo(Ids("m"), Ids("c"), Ids("s"), Ids("ch"), Ids("l"), Ids("t"), 1).Question)
+        Assert.Equal(3, QuestionsClass.GetQuestionNos(Ids("M"), Ids("C"), Ids("S"), Ids("Ch"), Ids("Mirrors"), Ids("t")).Rows.Count)
+        Assert.StartsWith("{\rtf1\ansi What does", QuestionsClass.GetQuestionByQNo(Ids("M"), Ids("C"), Ids("S"), Ids("Ch"), Ids("Mirrors"), Ids("t"), 1).Question)
         ' Manage Question Type lists the chapter's questions of a type; its Save answers the same way.
         Dim m As New QuestionsMoveForm
         m.Show()

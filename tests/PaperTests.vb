@@ -15,21 +15,10 @@ Public Class PaperTests
     ''' objective 1; T2 e short 1, f short 3. Returns the ids by name.
     ''' </summary>
     Private Shared Function Bank() As Dictionary(Of String, Integer)
-        Dim tag As String = "Paper " & Date.Now.Ticks, id As New Dictionary(Of String, Integer)
+        Dim tag As String = "Paper " & Date.Now.Ticks
+        Dim id As Dictionary(Of String, Integer) = Classification(tag, "Tenth", "Maths", "Algebra", "T1", "T2")
         ExamTypes_MastClass.Insert(New ExamTypes_MastClass_Properties With {.ExamName = tag})
         id("Exam") = ExamTypes_MastClass.GetExamTypes().Select("examName='" & tag & "'")(0)("id")
-        Medium_MastClass.Insert(New Medium_MastClass_Properties With {.Medium = tag})
-        id("M") = Medium_MastClass.GetMediums().Select("medium='" & tag & "'")(0)("id")
-        Class_MastClass.Insert(New Class_MastClass_Properties With {.ClassName = "Tenth", .MediumId = id("M")})
-        id("C") = Class_MastClass.GetClasses(id("M")).Rows(0)("id")
-        Subject_MastClass.Insert(New Subject_MastClass_Properties With {.SubjectName = "Maths", .ClassId = id("C"), .MediumId = id("M")})
-        id("S") = Subject_MastClass.GetSubjects(id("M"), id("C")).Rows(0)("id")
-        Chapter_MastClass.Insert(New Chapter_MastClass_Properties With {.ChapterName = "Algebra", .SubjectId = id("S"), .ClassId = id("C"), .MediumId = id("M")})
-        id("Ch") = Chapter_MastClass.GetChapters(id("M"), id("C"), id("S")).Rows(0)("id")
-        For Each t As String In {"T1", "T2"}
-            Lesson_MastClass.Insert(New Lesson_MastClass_Properties With {.LessonName = t, .ChapterId = id("Ch"), .SubjectId = id("S"), .ClassId = id("C"), .MediumId = id("M")})
-            id(t) = Lesson_MastClass.GetLessons(id("M"), id("C"), id("S"), id("Ch")).Select("lessonName='" & t & "'")(0)("id")
-        Next
         Dim types As DataTable = QuestionTypesClass.GetQuestionTypes(id("M"), "Maths")
         id("short") = types.Select("QuestionType='Short Answer Questions'")(0)("id")
         id("objective") = types.Select("QuestionType='Objective Type Questions'")(0)("id")
