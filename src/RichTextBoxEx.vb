@@ -40,7 +40,7 @@ Public Class RichTextBoxEx
     Private Sub ChangeSelectionFont(ByVal change As Func(Of Font, Font))
         Dim start As Integer = SelectionStart
         Dim length As Integer = SelectionLength
-        If length = 0 OrElse SelectionFont IsNot Nothing Then
+        If length = 0 Then
             SelectionFont = change(If(SelectionFont, Font))
             Exit Sub
         End If

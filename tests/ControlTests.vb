@@ -3,17 +3,26 @@ Imports System.Drawing.Printing
 
 Public Class ControlTests
     <Fact>
-    Public Sub StyleSwitchesKeepTheOtherStylesOfEachRun()
-        Using box As New RichTextBoxEx
-            box.Text = "one two"
-            box.Select(0, 3) : box.SetSelectionItalic(True)
-            box.Select(0, 7) : box.SetSelectionBold(True) : box.SetSelectionSize(14)
-            box.Select(0, 1)
-            Assert.Equal(FontStyle.Bold Or FontStyle.Italic, box.SelectionFont.Style)
+    Public Sub StyleSwitchesCombineSwitchOffAndKeepTheOtherStylesOfEachRun()
+        Using e As New frmQuestionEditor
+            e.Show()
+            e.SimpleTabControl1.SelectedIndex = 1
+            Dim box As RichTextBoxEx = e.richTextBoxEx1
+            box.Text = "one two three"
+            ' Bold, Italic and Underline on one word combine, and a second Bold turns bold off.
+            box.Select(4, 3) : e.RTB_23.PerformClick() : e.RTB_24.PerformClick() : e.RTB_25.PerformClick()
+            Assert.Equal(FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline, box.SelectionFont.Style)
+            e.RTB_23.PerformClick()
+            Assert.Equal(FontStyle.Italic Or FontStyle.Underline, box.SelectionFont.Style)
+            ' A font, then a size, over runs of mixed styles: each run keeps its style and the font.
+            Dim face As String = e.cmbFontName.Items.Cast(Of String).First(Function(f) f <> box.Font.Name)
+            box.Select(0, 13) : e.cmbFontName.SelectedItem = face : e.cmbFontSize.SelectedItem = "14"
+            box.Select(4, 1)
+            Assert.Equal(FontStyle.Italic Or FontStyle.Underline, box.SelectionFont.Style)
+            Assert.Equal(face, box.SelectionFont.Name)
             Assert.Equal(14.0F, box.SelectionFont.Size)
-            box.Select(0, 7) : box.SetSelectionBold(False)
-            box.Select(0, 1) : Assert.Equal(FontStyle.Italic, box.SelectionFont.Style)
-            box.Select(5, 1) : Assert.Equal(FontStyle.Regular, box.SelectionFont.Style)
+            box.Select(9, 1) : Assert.Equal(FontStyle.Regular, box.SelectionFont.Style)
+            Assert.Equal(face, box.SelectionFont.Name)
         End Using
     End Sub
 
