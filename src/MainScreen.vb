@@ -311,7 +311,7 @@ Partial Public Class MainScreen
 
     Private Sub HelpToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripButton.Click
         If System.IO.File.Exists(Application.StartupPath & "\QuickSetter.chm") Then
-            Process.Start(Application.StartupPath & "\QuickSetter.chm")
+            Open_Document(Application.StartupPath & "\QuickSetter.chm")
         Else
             MessageBox.Show("Help file not found", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
