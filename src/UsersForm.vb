@@ -47,11 +47,24 @@ Public Class UsersForm
         End If
     End Sub
 
+    Private Sub UsersDataGridView_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles UsersDataGridView.KeyDown
+        ' Mono's grid deletes the selected rows for the Delete key without raising UserDeletingRow: a refused row is unselected first
+        For Each row As DataGridViewRow In UsersDataGridView.SelectedRows
+            Dim deleting As New DataGridViewRowCancelEventArgs(row)
+            If e.KeyCode = Keys.Delete Then UsersDataGridView_UserDeletingRow(sender, deleting)
+            row.Selected = Not deleting.Cancel
+        Next
+    End Sub
+
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         Me.Close()
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+        ' Mono's grid adds an empty row to the table each time its new row is entered and left
+        For Each emptyRow As DataRow In myUsers.Tables("Users").Select("UserId IS NULL AND Password IS NULL AND QuestionEntry IS NULL AND QuestionModify IS NULL AND QuestionDelete IS NULL AND QPPrepare IS NULL")
+            emptyRow.Delete()
+        Next
         If myUsers.HasChanges Then
             myUsers.WriteXml(Application.StartupPath + "\Users.xml")
             MessageBox.Show("Users data saved")

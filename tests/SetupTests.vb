@@ -224,4 +224,20 @@ Public Class SetupTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DeleteKeyOnAUsersRowHeaderRefusesAdminAndDeletesAnotherUser()
+        Dim users As New UsersForm
+        users.Show()
+        myUsers.Tables("Users").Rows.Add("clerk7", "c7", "Yes", "No", "No", "Yes")
+        Dim grid As DataGridView = users.UsersDataGridView, invoke = Sub(name As String, e As EventArgs) grid.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {e})
+        Dim delete = Sub(row As Integer)
+                         Dim header As New MouseEventArgs(MouseButtons.Left, 1, grid.RowHeadersWidth \ 2, grid.GetRowDisplayRectangle(row, True).Top + 5, 0)
+                         invoke("OnMouseDown", header) : invoke("OnMouseUp", header) : invoke("OnKeyDown", New KeyEventArgs(Keys.Delete))
+                     End Sub
+        Assert.Equal({"Invalid delete"}, Answering(Sub() delete(0)))
+        Assert.Empty(Answering(Sub() delete(1)))
+        Assert.Equal({"Admin"}, myUsers.Tables("Users").Select().Select(Function(r) CStr(r("UserId"))))
+        users.Close()
+    End Sub
+
 End Class
