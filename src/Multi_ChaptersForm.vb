@@ -12,8 +12,9 @@ Public Class Multi_ChaptersForm
         myNewChapters.Columns.Add("ChapterId", GetType(Integer))
         myNewChapters.Columns.Add("RecordType", GetType(String))
         ' Duplicate chapter names are rejected by the table, both for rows loaded below and for
-        ' rows typed into the grid.
-        myNewChapters.Columns("ChapterName").Unique = True
+        ' rows typed into the grid. Blank names may repeat: Mono's grid adds its empty new row to
+        ' the table each time that row is left.
+        AddHandler myNewChapters.RowChanging, Sub(s, ev) If ev.Row("ChapterName").ToString <> "" AndAlso myNewChapters.Select("ChapterName='" & ev.Row("ChapterName").ToString.Replace("'", "''") & "'").Any(Function(r) r IsNot ev.Row) Then Throw New ConstraintException("Chapter '" & ev.Row("ChapterName").ToString & "' is already present.")
 
         Dim chaptersTable As DataTable = Chapter_MastClass.GetChapters(MediumId, ClassId, SubjId)
 

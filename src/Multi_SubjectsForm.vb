@@ -20,9 +20,10 @@ Public Class Multi_SubjectsForm
         myNewSubjects.Columns.Add("SubjectName", GetType(String))
         myNewSubjects.Columns.Add("SubjectId", GetType(Integer))
         myNewSubjects.Columns.Add("RecordType", GetType(String))
-        ' With unique names, adding or editing a row to repeat a subject name already in the grid
-        ' throws a ConstraintException.
-        myNewSubjects.Columns("SubjectName").Unique = True
+        ' Adding or editing a row to repeat a subject name already in the grid throws a
+        ' ConstraintException, as Unique = True did; blank names may repeat, since Mono's grid adds
+        ' its empty new row to the table each time that row is left.
+        AddHandler myNewSubjects.RowChanging, Sub(s, ev) If ev.Row("SubjectName").ToString <> "" AndAlso myNewSubjects.Select("SubjectName='" & ev.Row("SubjectName").ToString.Replace("'", "''") & "'").Any(Function(r) r IsNot ev.Row) Then Throw New ConstraintException("Subject '" & ev.Row("SubjectName").ToString & "' is already present.")
         mySubjects = SubjectClass.GetSubjects()
         Dim NewSubjects As DataTable = Subject_MastClass.GetSubjects(MediumId, ClassId)
 

@@ -18,8 +18,9 @@ Public Class Multi_TopicsForm
         myNewTopics.Columns.Add("TopicId", GetType(Integer))
         myNewTopics.Columns.Add("RecordType", GetType(String))
         ' Duplicate topic names, whether loaded or typed into the grid, raise a
-        ' ConstraintException.
-        myNewTopics.Columns("TopicName").Unique = True
+        ' ConstraintException. Blank names may repeat: Mono's grid adds its empty new row to the
+        ' table each time that row is left.
+        AddHandler myNewTopics.RowChanging, Sub(s, ev) If ev.Row("TopicName").ToString <> "" AndAlso myNewTopics.Select("TopicName='" & ev.Row("TopicName").ToString.Replace("'", "''") & "'").Any(Function(r) r IsNot ev.Row) Then Throw New ConstraintException("Topic '" & ev.Row("TopicName").ToString & "' is already present.")
         Dim myTopics As DataTable = Lesson_MastClass.GetLessons(MediumId, ClassId, SubjId, ChapterId)
         For Each myrow As DataRow In myTopics.Rows
             NewRow = myNewTopics.NewRow

@@ -153,6 +153,19 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub AddDialogGridsTakeRepeatedBlankRowsButRefuseARepeatedName()
+        ' Mono's grid adds its empty new row to the bound table each time that row is left.
+        For Each dialog As Form In {New Multi_SubjectsForm, New Multi_ChaptersForm, New Multi_TopicsForm}
+            dialog.Show()
+            Dim table As DataTable = dialog.Controls.OfType(Of DataGridView)().Single().DataSource
+            table.Rows.Add() : table.Rows.Add()
+            table.Rows.Add("Optics S7")
+            Assert.Throws(Of ConstraintException)(Sub() table.Rows.Add("Optics S7"))
+            dialog.Close()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ExamTypesAreAddedRenamedAndDeleted()
         Dim f As New frmSetup
         f.Show()
