@@ -30,6 +30,9 @@ Public Class Multi_ChaptersForm
         ' Keeps RecordType hidden; only the designer columns bind to the table.
         ChaptersDataGridView.AutoGenerateColumns = False
         ChaptersDataGridView.DataSource = myNewChapters
+        ' Mono's grid leaves a chapter typed into its new row uncommitted, and once another row was current it
+        ' cancels that row when it is left and then fails (ArgumentOutOfRangeException): the row is committed here.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler ChaptersDataGridView.CellEndEdit, Sub() BindingContext(myNewChapters).EndCurrentEdit()
 
 
     End Sub

@@ -108,6 +108,9 @@ Public Class Multi_SubjectsForm
     End Sub
 
     Private Sub SubjectsDataGridView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles SubjectsDataGridView.CellEndEdit
+        ' Mono's grid leaves a subject typed into its new row uncommitted, and once another row was current it
+        ' cancels that row when it is left and then fails (ArgumentOutOfRangeException): the row is committed here.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then BindingContext(myNewSubjects).EndCurrentEdit()
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click

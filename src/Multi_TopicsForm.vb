@@ -34,6 +34,9 @@ Public Class Multi_TopicsForm
         ' Only the designer columns are shown, so RecordType stays hidden.
         TopicsDataGridView.AutoGenerateColumns = False
         TopicsDataGridView.DataSource = myNewTopics
+        ' Mono's grid leaves a topic typed into its new row uncommitted, and once another row was current it
+        ' cancels that row when it is left and then fails (ArgumentOutOfRangeException): the row is committed here.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler TopicsDataGridView.CellEndEdit, Sub() BindingContext(myNewTopics).EndCurrentEdit()
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
