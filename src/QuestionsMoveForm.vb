@@ -125,6 +125,14 @@ Public Class QuestionsMoveForm
         Next
     End Sub
     Private Sub Control_MouseUp(ByVal Sender As Object, ByVal e As MouseEventArgs)
+        ' The menu opens halfway across the clicked control, at its top edge.
+        ContextMenu1.Show(Sender, New Point(Sender.location.x + (Sender.width / 2), 0))
+    End Sub
+
+    Private Sub ContextMenu1_Popup(ByVal MenuSender As Object, ByVal e As System.EventArgs) Handles ContextMenu1.Popup
+        ' The row and the items shown are set as the menu opens: under Mono a right-click opens
+        ' it, and its item is chosen, before Control_MouseUp runs.
+        Dim Sender As Object = ContextMenu1.SourceControl
         ' This relies on each row being added as check box, number box, rich text box. From the
         ' number box, the previous control is the row's check box and the next is its question
         ' text.
@@ -158,8 +166,6 @@ Public Class QuestionsMoveForm
             Next
         Else
         End If
-        ' The menu opens halfway across the clicked control, at its top edge.
-        ContextMenu1.Show(Sender, New Point(Sender.location.x + (Sender.width / 2), 0))
     End Sub
 
     Private Sub Control_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

@@ -41,6 +41,12 @@ Partial Public Class frmClipArt
         pnlImages.Refresh()
 
     End Sub
+
+    Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+        ' The window has no frame or close box, so Escape closes it.
+        If keyData = Keys.Escape Then Me.Close() : Return True
+        Return MyBase.ProcessDialogKey(keyData)
+    End Function
 #End Region
 
 #Region "Functions"
