@@ -12,8 +12,8 @@ Public Class Multi_ChaptersForm
         myNewChapters.Columns.Add("ChapterId", GetType(Integer))
         myNewChapters.Columns.Add("RecordType", GetType(String))
         ' Duplicate chapter names are rejected by the table, both for rows loaded below and for
-        ' rows typed into the grid. Blank names may repeat: Mono's grid adds its empty new row to
-        ' the table each time that row is left.
+        ' rows typed into the grid. Blank names may repeat: under Mono the table holds
+        ' empty rows to type into (KeepTypedGridRows).
         AddHandler myNewChapters.RowChanging, Sub(s, ev) If ev.Row("ChapterName").ToString <> "" AndAlso myNewChapters.Select("ChapterName='" & ev.Row("ChapterName").ToString.Replace("'", "''") & "'").Any(Function(r) r IsNot ev.Row) Then Throw New ConstraintException("Chapter '" & ev.Row("ChapterName").ToString & "' is already present.")
 
         Dim chaptersTable As DataTable = Chapter_MastClass.GetChapters(MediumId, ClassId, SubjId)
@@ -29,10 +29,8 @@ Public Class Multi_ChaptersForm
 
         ' Keeps RecordType hidden; only the designer columns bind to the table.
         ChaptersDataGridView.AutoGenerateColumns = False
+        KeepTypedGridRows(ChaptersDataGridView, myNewChapters)
         ChaptersDataGridView.DataSource = myNewChapters
-        ' Mono's grid leaves a chapter typed into its new row uncommitted, and once another row was current it
-        ' cancels that row when it is left and then fails (ArgumentOutOfRangeException): the row is committed here.
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler ChaptersDataGridView.CellEndEdit, Sub() BindingContext(myNewChapters).EndCurrentEdit()
 
 
     End Sub

@@ -21,8 +21,8 @@ Public Class Multi_SubjectsForm
         myNewSubjects.Columns.Add("SubjectId", GetType(Integer))
         myNewSubjects.Columns.Add("RecordType", GetType(String))
         ' Adding or editing a row to repeat a subject name already in the grid throws a
-        ' ConstraintException, as Unique = True did; blank names may repeat, since Mono's grid adds
-        ' its empty new row to the table each time that row is left.
+        ' ConstraintException, as Unique = True did; blank names may repeat, since under Mono the
+        ' table holds empty rows to type into (KeepTypedGridRows).
         AddHandler myNewSubjects.RowChanging, Sub(s, ev) If ev.Row("SubjectName").ToString <> "" AndAlso myNewSubjects.Select("SubjectName='" & ev.Row("SubjectName").ToString.Replace("'", "''") & "'").Any(Function(r) r IsNot ev.Row) Then Throw New ConstraintException("Subject '" & ev.Row("SubjectName").ToString & "' is already present.")
         mySubjects = SubjectClass.GetSubjects()
         Dim NewSubjects As DataTable = Subject_MastClass.GetSubjects(MediumId, ClassId)
@@ -52,6 +52,7 @@ Public Class Multi_SubjectsForm
         ' This is set before binding so only the designer columns show and RecordType stays
         ' hidden.
         SubjectsDataGridView.AutoGenerateColumns = False
+        KeepTypedGridRows(SubjectsDataGridView, myNewSubjects)
         SubjectsDataGridView.DataSource = myNewSubjects
     End Sub
 
@@ -67,7 +68,8 @@ Public Class Multi_SubjectsForm
                 ' For New rows, SubjectId holds the master id taken from the list item.
                 NewRow("SubjectId") = CheckedLVItem.SubItems.Item(1).Text
                 NewRow("RecordType") = "New"
-                myNewSubjects.Rows.Add(NewRow)
+                ' Under Mono the table ends in an empty row to type into (KeepTypedGridRows): moved subjects go before it.
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then myNewSubjects.Rows.InsertAt(NewRow, myNewSubjects.Rows.Count - 1) Else myNewSubjects.Rows.Add(NewRow)
             Next
         End If
 
@@ -108,9 +110,6 @@ Public Class Multi_SubjectsForm
     End Sub
 
     Private Sub SubjectsDataGridView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles SubjectsDataGridView.CellEndEdit
-        ' Mono's grid leaves a subject typed into its new row uncommitted, and once another row was current it
-        ' cancels that row when it is left and then fails (ArgumentOutOfRangeException): the row is committed here.
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then BindingContext(myNewSubjects).EndCurrentEdit()
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click

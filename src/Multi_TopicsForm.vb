@@ -18,8 +18,8 @@ Public Class Multi_TopicsForm
         myNewTopics.Columns.Add("TopicId", GetType(Integer))
         myNewTopics.Columns.Add("RecordType", GetType(String))
         ' Duplicate topic names, whether loaded or typed into the grid, raise a
-        ' ConstraintException. Blank names may repeat: Mono's grid adds its empty new row to the
-        ' table each time that row is left.
+        ' ConstraintException. Blank names may repeat: under Mono the table holds empty
+        ' rows to type into (KeepTypedGridRows).
         AddHandler myNewTopics.RowChanging, Sub(s, ev) If ev.Row("TopicName").ToString <> "" AndAlso myNewTopics.Select("TopicName='" & ev.Row("TopicName").ToString.Replace("'", "''") & "'").Any(Function(r) r IsNot ev.Row) Then Throw New ConstraintException("Topic '" & ev.Row("TopicName").ToString & "' is already present.")
         Dim myTopics As DataTable = Lesson_MastClass.GetLessons(MediumId, ClassId, SubjId, ChapterId)
         For Each myrow As DataRow In myTopics.Rows
@@ -33,10 +33,8 @@ Public Class Multi_TopicsForm
         Next
         ' Only the designer columns are shown, so RecordType stays hidden.
         TopicsDataGridView.AutoGenerateColumns = False
+        KeepTypedGridRows(TopicsDataGridView, myNewTopics)
         TopicsDataGridView.DataSource = myNewTopics
-        ' Mono's grid leaves a topic typed into its new row uncommitted, and once another row was current it
-        ' cancels that row when it is left and then fails (ArgumentOutOfRangeException): the row is committed here.
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler TopicsDataGridView.CellEndEdit, Sub() BindingContext(myNewTopics).EndCurrentEdit()
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click

@@ -65,5 +65,21 @@ Module modCommon
     Public m_ImageSel As Boolean = False
     Public m_SavedImage As Bitmap = Nothing
     Public m_ValidSerialKey As Boolean = False
+    ''' <summary>
+    ''' Under Mono, lets the add dialogs' grids keep every name typed into them. Mono's grid starts an
+    ''' AddNew row on the table's view for its new row, and the view announces that row again once it
+    ''' is committed, so the grid loses track of its new row and the next name lands in the same row.
+    ''' Here the view adds no rows: the table holds an empty last row to type into, and the next one
+    ''' is added as its edit begins. A repeated name (the table's ConstraintException) is shown, as
+    ''' Windows' grid reports it, and stays in its cell to be corrected or undone with Escape.
+    ''' Call before the grid is bound.
+    ''' </summary>
+    Public Sub KeepTypedGridRows(ByVal grid As DataGridView, ByVal table As DataTable)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        table.DefaultView.AllowNew = False
+        table.Rows.Add()
+        AddHandler grid.CellBeginEdit, Sub(s, e) If e.RowIndex = grid.Rows.Count - 1 Then table.Rows.Add()
+        AddHandler grid.DataError, Sub(s, e) MessageBox.Show(e.Exception.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Sub
 
 End Module

@@ -153,16 +153,38 @@ Public Class SetupTests
     End Sub
 
     <Fact>
-    Public Sub AddDialogGridsTakeRepeatedBlankRowsButRefuseARepeatedName()
-        ' Mono's grid adds its empty new row to the bound table each time that row is left.
-        For Each dialog As Form In {New Multi_SubjectsForm, New Multi_ChaptersForm, New Multi_TopicsForm}
-            dialog.Show()
-            Dim table As DataTable = dialog.Controls.OfType(Of DataGridView)().Single().DataSource
-            table.Rows.Add() : table.Rows.Add()
-            table.Rows.Add("Optics S7")
-            Assert.Throws(Of ConstraintException)(Sub() table.Rows.Add("Optics S7"))
-            dialog.Close()
+    Public Sub AddDialogGridsKeepEveryTypedNameAndRefuseARepeatedOne()
+        Dim id As Dictionary(Of String, Integer) = Classification("Grid Board S7", "Grid Std S7", "Grid Subject S7", "Plants S7", "Leaves S7")
+        Dim dialogs As Func(Of Form)() = {Function() New Multi_SubjectsForm With {.MediumId = id("M"), .ClassId = id("C")},
+                                          Function() New Multi_ChaptersForm With {.MediumId = id("M"), .ClassId = id("C"), .SubjId = id("S")},
+                                          Function() New Multi_TopicsForm With {.MediumId = id("M"), .ClassId = id("C"), .SubjId = id("S"), .ChapterId = id("Ch")}}
+        For Each dialog As Func(Of Form) In dialogs
+            Dim f As Form = dialog(), grid As DataGridView = Nothing
+            Dim names = Function() grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(0).Value)).Where(Function(n) n <> "").OrderBy(Function(n) n).ToArray()
+            f.Show()
+            grid = f.Controls.OfType(Of DataGridView)().Single()
+            Dim existing As String = Assert.Single(names())
+            ' Each name is typed where the cursor stands, starting in the grid's last row, and left with Enter.
+            grid.CurrentCell = grid.Rows(grid.Rows.Count - 1).Cells(0)
+            Dim said As String() = Answering(Sub()
+                                                 For Each name As String In {"Cells S7", "Tissues S7", existing, "Bones S7"}
+                                                     grid.BeginEdit(True)
+                                                     grid.EditingControl.Text = name
+                                                     grid.GetType().GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Enter})
+                                                 Next
+                                             End Sub)
+            Assert.EndsWith("'" & existing & "' is already present.", Assert.Single(said))
+            CType(Member(f, "SaveButton"), Button).PerformClick()
+            f = dialog()
+            f.Show()
+            grid = f.Controls.OfType(Of DataGridView)().Single()
+            Assert.Equal({"Bones S7", "Cells S7", existing, "Tissues S7"}.OrderBy(Function(n) n), names())
+            f.Close()
         Next
+        For Each r As DataRow In Lesson_MastClass.GetLessons(id("M"), id("C"), id("S"), id("Ch")).Rows : Lesson_MastClass.Delete(r("id")) : Next
+        For Each r As DataRow In Chapter_MastClass.GetChapters(id("M"), id("C"), id("S")).Rows : Chapter_MastClass.Delete(r("id")) : Next
+        For Each r As DataRow In Subject_MastClass.GetSubjects(id("M"), id("C")).Rows : Subject_MastClass.Delete(r("id")) : Next
+        Class_MastClass.Delete(id("C")) : Medium_MastClass.Delete(id("M"))
     End Sub
 
     <Fact>
