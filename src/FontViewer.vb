@@ -164,11 +164,20 @@ Public Class FontViewer
 
     End Sub
 
-    Private Sub Viewer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(m_pen), 0, 0, Me.Size.Width - 1, Me.Size.Height - 1)
+    Private Sub Viewer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+        Using p As New System.Drawing.Pen(m_pen)
+            e.Graphics.DrawRectangle(p, 0, 0, Me.Size.Width - 1, Me.Size.Height - 1)
+        End Using
     End Sub
 
     Public Sub Clear()
+        Dim ctls(Me.Controls.Count - 1) As Control
+        Me.Controls.CopyTo(ctls, 0)
+        For Each ctl As Control In ctls
+            Dim f As Font = ctl.Font
+            ctl.Dispose()
+            If f IsNot Me.Font Then f.Dispose()
+        Next
         Me.Controls.Clear()
     End Sub
 
@@ -180,8 +189,11 @@ Public Class FontViewer
         ' Drawing on CreateGraphics is not kept, so the next repaint of this tile removes the blue
         ' highlight.
         g = Sender.CreateGraphics
-        g.FillRectangle(New SolidBrush(Color.Blue), New Rectangle(0, 0, Sender.width, Sender.height))
+        Using b As New SolidBrush(Color.Blue)
+            g.FillRectangle(b, New Rectangle(0, 0, Sender.width, Sender.height))
+        End Using
         g.DrawString(Sender.text, Sender.font, Brushes.White, 4, 1)
+        g.Dispose()
     End Sub
 
     ''' <summary>
