@@ -5,6 +5,7 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim myForm As New frmSetup
         myForm.ShowDialog()
+        myForm.Dispose()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -16,5 +17,6 @@ Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim myForm As New frmQSelection
         myForm.ShowDialog()
+        myForm.Dispose()
     End Sub
 End Class
