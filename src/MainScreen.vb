@@ -70,17 +70,19 @@ Partial Public Class MainScreen
                     ' An empty array is skipped because deserializing an empty stream throws, and
                     ' that would show the error box on every start.
                     If sLogo.Length > 0 Then
-                        Dim ms As MemoryStream = New MemoryStream(sLogo, True)
-                        Dim binaryFormatter As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                        ' The binder must be set before Deserialize runs. Without it, the stream
-                        ' could name any serializable type and it would be built.
-                        binaryFormatter.Binder = New SchoolLogoBinder
-                        Dim imgOutput As Image = CType(binaryFormatter.Deserialize(ms), Image)
-                        ' The file is overwritten on every load and always written as JPEG,
-                        ' whatever format the stored image had. If this fails, for example on a
-                        ' read-only folder, the Catch shows the message and the Fonts.exe step
-                        ' below is skipped, because both share one Try.
-                        imgOutput.Save(Application.StartupPath & "\SchoolLogo.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                        Using ms As MemoryStream = New MemoryStream(sLogo, True)
+                            Dim binaryFormatter As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                            ' The binder must be set before Deserialize runs. Without it, the stream
+                            ' could name any serializable type and it would be built.
+                            binaryFormatter.Binder = New SchoolLogoBinder
+                            Using imgOutput As Image = CType(binaryFormatter.Deserialize(ms), Image)
+                                ' The file is overwritten on every load and always written as JPEG,
+                                ' whatever format the stored image had. If this fails, for example on a
+                                ' read-only folder, the Catch shows the message and the Fonts.exe step
+                                ' below is skipped, because both share one Try.
+                                imgOutput.Save(Application.StartupPath & "\SchoolLogo.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                            End Using
+                        End Using
                     End If
                 End If
             End If
