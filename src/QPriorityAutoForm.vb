@@ -18,8 +18,14 @@ Public Class QPriorityAutoForm
         If QPrioritySelected <> "" Then
             Dim QPrioritysSplited() As String = QPrioritySelected.Split(","c)
             For Each Priority As String In QPrioritysSplited
-                ' True includes subitems, so a stored id finds its row through the Id column.
-                Dim PriorityFind As ListViewItem = QPriorityListView.FindItemWithText(Priority, True, 0)
+                ' A stored id finds its row through an exact match on the Id column.
+                Dim PriorityFind As ListViewItem = Nothing
+                For Each lvSearch As ListViewItem In QPriorityListView.Items
+                    If lvSearch.SubItems(1).Text = Priority Then
+                        PriorityFind = lvSearch
+                        Exit For
+                    End If
+                Next
                 If PriorityFind IsNot Nothing Then
                     PriorityFind.Checked = True
                 End If
