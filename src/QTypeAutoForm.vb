@@ -26,12 +26,13 @@ Public Class QTypeAutoForm
         If Not QTypeSelected = "" Then
             Dim sp() As String = QTypeSelected.Split(",")
             For Each d As String In sp
-                ' Sub-items are searched too, so an id finds its row through the hidden Id column;
-                ' the first item whose text begins with d is checked.
-                Dim item As ListViewItem = QTypeListView.FindItemWithText(d, True, 0)
-                If Not item Is Nothing Then
-                    item.Checked = True
-                End If
+                ' An id finds its row through the hidden Id column;
+                ' only the item whose id equals d is checked.
+                For Each item As ListViewItem In QTypeListView.Items
+                    If item.SubItems(1).Text = d Then
+                        item.Checked = True
+                    End If
+                Next
             Next
         End If
 

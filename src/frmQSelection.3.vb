@@ -408,9 +408,12 @@ ANo:
                 myTopic = Dr("ChapterId")
             End If
             If myQType <> Dr("QTypeId") Then
-                ' The id is matched by text prefix across sub-items of the checked-type list. When
-                ' nothing matches, the raw id is shown.
-                Dim QuestionTypeRow As ListViewItem = QuestionTypeListView.FindItemWithText(Dr("QTypeId"), True, 0)
+                ' The id is matched exactly on the Id column of the type list. When nothing
+                ' matches, the raw id is shown.
+                Dim QuestionTypeRow As ListViewItem = Nothing
+                For Each lvType As ListViewItem In QuestionTypeListView.Items
+                    If lvType.SubItems(1).Text = CStr(Dr("QTypeId")) Then QuestionTypeRow = lvType
+                Next
                 myChapterLabel = New Label
                 myChapterLabel.BorderStyle = BorderStyle.FixedSingle
                 myChapterLabel.Font = New Font("Microsoft Sans Serif", 12.25, FontStyle.Bold, GraphicsUnit.Point, 0)
