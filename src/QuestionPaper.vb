@@ -116,10 +116,11 @@ Public Class QuestionPaper
             ' held.
             Dim m_Image As Bitmap = Image.FromFile(OFD_Image.FileName)
 
-            Clipboard.SetDataObject(m_Image)
+            Clipboard.SetDataObject(m_Image, True)
 
             Dim Format As DataFormats.Format = DataFormats.GetFormat(DataFormats.Bitmap)
             richTextBoxEx1.Paste()
+            m_Image.Dispose()
         End If
     End Sub
 
@@ -255,9 +256,9 @@ Public Class QuestionPaper
             ' has to set them before it returns.
             richTextBoxEx1.SelectionFont = m_Click_EqFont
             richTextBoxEx1.SelectedText = Chr(m_Click_EqChar)
-            ' The saved font is reapplied at the end of the text, where the caret has just been
-            ' moved.
-            richTextBoxEx1.SelectionStart = richTextBoxEx1.TextLength
+            ' The saved font is reapplied just after the inserted symbol, where the caret now
+            ' stands.
+            richTextBoxEx1.SelectionLength = 0
             richTextBoxEx1.SelectionFont = m_EqFont
         End If
     End Sub
@@ -498,6 +499,7 @@ Public Class QuestionPaper
             Next
 
         Next
+        x.Dispose()
 
 
     End Sub
@@ -570,7 +572,7 @@ Public Class QuestionPaper
             ' Chr(128) is a marker expected to appear in the RTF as the escape \'80, which is then
             ' swapped for the table. Any other \'80 already in the text is replaced as well.
             .SelectedText = Chr(128)
-            .SelectionStart = 1
+            .SelectionStart = 0
             .SelectionLength = .TextLength
             Dim m_SelText As String
             m_SelText = .SelectedRtf
