@@ -121,7 +121,8 @@ Public Class QuestionTypesClass
             For i As Integer = 0 To names.Count - 1
                 placeholders.Add("@SubjectName" & i.ToString())
             Next
-            Dim da As New OleDb.OleDbDataAdapter("Select id, QuestionType, AnswerType from QuestionTypes where MediumId=@MediumId and SubjectName in (" & String.Join(", ", placeholders) & ")", cn)
+            Dim subjectFilter As String = If(names.Count = 0, "1=0", "SubjectName in (" & String.Join(", ", placeholders) & ")")
+            Dim da As New OleDb.OleDbDataAdapter("Select id, QuestionType, AnswerType from QuestionTypes where MediumId=@MediumId and " & subjectFilter, cn)
             da.SelectCommand.Parameters.AddWithValue("@MediumId", MediumId)
             For i As Integer = 0 To names.Count - 1
                 da.SelectCommand.Parameters.AddWithValue(placeholders(i), names(i))
