@@ -45,6 +45,9 @@ Public Class QuestionsImportForm
 
         myY = 0
         pnlControls.Visible = False
+        Do While pnlControls.Controls.Count > 0
+            pnlControls.Controls(0).Dispose()
+        Loop
         pnlControls.Controls.Clear()
         m_QHeadings.Clear()
 
@@ -251,7 +254,7 @@ Public Class QuestionsImportForm
 
         End If
 
-        ContextMenu1.Show(Sender, New Point(Sender.location.x + Sender.width / 2, 0))
+        ContextMenu1.Show(Sender, New Point(Sender.width / 2, 0))
     End Sub
 
     Private Sub Control_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

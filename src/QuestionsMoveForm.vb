@@ -40,6 +40,9 @@ Public Class QuestionsMoveForm
         myY = 0
 
         pnlControls.Visible = False
+        For idx As Integer = pnlControls.Controls.Count - 1 To 0 Step -1
+            pnlControls.Controls(idx).Dispose()
+        Next
         pnlControls.Controls.Clear()
         m_QHeadings.Clear()
 
@@ -126,7 +129,7 @@ Public Class QuestionsMoveForm
     End Sub
     Private Sub Control_MouseUp(ByVal Sender As Object, ByVal e As MouseEventArgs)
         ' The menu opens halfway across the clicked control, at its top edge.
-        ContextMenu1.Show(Sender, New Point(Sender.location.x + (Sender.width / 2), 0))
+        ContextMenu1.Show(Sender, New Point(Sender.width / 2, 0))
     End Sub
 
     Private Sub ContextMenu1_Popup(ByVal MenuSender As Object, ByVal e As System.EventArgs) Handles ContextMenu1.Popup
@@ -148,10 +151,12 @@ Public Class QuestionsMoveForm
         Next
         If mySelControl.checked = True Then
             Dim blnShow As Boolean = False
+            Dim str_MarkedText As String = mySelControl.tag.ToString
+            str_MarkedText = str_MarkedText.Substring(0, str_MarkedText.LastIndexOf("|", str_MarkedText.LastIndexOf("|") - 1))
             For Each myMenuItem As MenuItem In ContextMenu1.MenuItems
-                If myMenuItem.Text <> mySelControl.tag Then
+                If myMenuItem.Text <> str_MarkedText Then
                     For Each myMenuItem1 As MenuItem In myMenuItem.MenuItems
-                        If (myMenuItem.Text & " | " & myMenuItem1.Text) <> mySelControl.tag Then
+                        If (myMenuItem.Text & " | " & myMenuItem1.Text) <> str_MarkedText Then
                             myMenuItem1.Visible = False
                         Else
                             blnShow = True
@@ -322,10 +327,10 @@ Public Class QuestionsMoveForm
                                 ChapterComboBox.Text & "\" & QuestionTypeComboBox.Text & "\" & myNextControl.Text & ".rtf"
                         QNO = Me.Get_QNo(Application.StartupPath & "\Info\" & MediumComboBox.Text & "\" & _
                                     StandardComboBox.Text & "\" & SubjectComboBox.Text & "\" & _
-                                    ChapterComboBox.Text & "\" & ControlNew.tag.ToString.Replace("Move to ", "")).ToString
+                                    ChapterComboBox.Text & "\" & ControlNew.tag.ToString.Split("|")(0).Replace("Move to ", "")).ToString
                         Dest = Application.StartupPath & "\Info\" & MediumComboBox.Text & "\" & StandardComboBox.Text & "\" & _
                                     SubjectComboBox.Text & "\" & ChapterComboBox.Text & "\" & _
-                                    ControlNew.tag.ToString.Replace("Move to ", "") & "\" & QNO & ".rtf"
+                                    ControlNew.tag.ToString.Split("|")(0).Replace("Move to ", "") & "\" & QNO & ".rtf"
                         IO.File.Move(Src, Dest)
                     Else
                         Src = Application.StartupPath & "\Info\" & MediumComboBox.Text & "\" & _
@@ -368,9 +373,9 @@ Public Class QuestionsMoveForm
                 ' non-numeric name counts as 0.
                 MaxQNo = Val(str.Substring(InStrRev(str, "\"), InStrRev(str, ".") - InStrRev(str, "\") - 1))
             End If
-            ' SortedList.Add throws on a repeated key, so names such as "7.rtf" and "07.rtf" in
-            ' one folder stop the count.
-            sl.Add(Val(str.Substring(InStrRev(str, "\"), InStrRev(str, ".") - InStrRev(str, "\") - 1)), str)
+            ' A repeated key, as from names such as "7.rtf" and "07.rtf" in one folder, keeps
+            ' only the last path.
+            sl(Val(str.Substring(InStrRev(str, "\"), InStrRev(str, ".") - InStrRev(str, "\") - 1))) = str
             i += 1
         Next
         ' An empty or new folder gives 1. Files 3.rtf and 7.rtf give 8. MaxQNo is an Int16, so

@@ -79,7 +79,7 @@ Partial Public Class frmQSelection
             Next
 
         End If
-        ContextMenu1.Show(Sender, New Point(Sender.location.x + Sender.width / 2, 0))
+        ContextMenu1.Show(Sender, New Point(Sender.width / 2, 0))
 
     End Sub
 

@@ -55,6 +55,9 @@ Partial Public Class frmQSelectionAuto
         myY = 0
         ' Hiding the panel before Clear avoids redrawing it on each removal.
         pnlControls.Visible = False
+        Do While pnlControls.Controls.Count > 0
+            pnlControls.Controls(0).Dispose()
+        Loop
         pnlControls.Controls.Clear()
         m_QHeadings.Clear() : FindFiles()
         myUniqueId = 1
