@@ -7,7 +7,7 @@ Imports System.IO
 Public Class RestoreForm
 
     Private Sub BackUpButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackUpButton.Click
-        Dim CurrentDirectoryPath As String
+        Dim CurrentDirectoryPath As String = Nothing
 
         ' The text box is disabled, so only the browse dialog fills it.
         If BrowseTextBox.Text = String.Empty Then
@@ -29,8 +29,8 @@ Public Class RestoreForm
             ' the second.
             CurrentDirectoryPath = Application.StartupPath & "\BackUp" & "\BackUp" & "_" & System.DateTime.Now.Day & "-" & System.DateTime.Now.Month & "-" & System.DateTime.Now.Year & "-" & System.DateTime.Now.Hour & "-" & System.DateTime.Now.Minute & "-" & System.DateTime.Now.Second
             Directory.CreateDirectory(CurrentDirectoryPath)
-            ' These folders are moved, not copied. If a later step throws, the earlier moves are
-            ' not undone and the unzip does not run.
+            ' These folders are moved, not copied. If a later step throws, the moved folders and
+            ' the copied files are put back in the application directory.
             Directory.Move(Application.StartupPath & "\" & "ClipArt", CurrentDirectoryPath & "\" & "ClipArt")
             Directory.Move(Application.StartupPath & "\" & "Info", CurrentDirectoryPath & "\" & "Info")
             Directory.Move(Application.StartupPath & "\" & "Equation", CurrentDirectoryPath & "\" & "Equation")
@@ -50,10 +50,33 @@ Public Class RestoreForm
             MessageBox.Show("Restore Completed", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             System.Threading.Thread.Sleep(1000)
         Catch ex As Exception
+            If CurrentDirectoryPath IsNot Nothing Then
+                Try
+                    RestoreMovedData(CurrentDirectoryPath)
+                Catch restoreEx As Exception
+                    MessageBox.Show(restoreEx.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
+            End If
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Cursor = Cursors.Default
         End Try
+    End Sub
+
+    Private Sub RestoreMovedData(ByVal BackUpPath As String)
+        For Each FolderName As String In New String() {"ClipArt", "Info", "Equation"}
+            If Directory.Exists(BackUpPath & "\" & FolderName) Then
+                If Directory.Exists(Application.StartupPath & "\" & FolderName) Then
+                    Directory.Delete(Application.StartupPath & "\" & FolderName, True)
+                End If
+                Directory.Move(BackUpPath & "\" & FolderName, Application.StartupPath & "\" & FolderName)
+            End If
+        Next
+        For Each FileName As String In New String() {"AcademicYear.xml", "ExamTypes.xml", "Information.xml", "Information.rits", "login info.txt", "PrevPapers.xml", "QuestionTypes.xml", "Sections.xml", "Setups.xml", "Users.xml"}
+            If File.Exists(BackUpPath & "\" & FileName) Then
+                File.Copy(BackUpPath & "\" & FileName, Application.StartupPath & "\" & FileName, True)
+            End If
+        Next
     End Sub
 
     Private Sub BrowseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
