@@ -92,14 +92,14 @@ Public Class SectionsClass
                     End If
 
                     For Each dr As DataRow In Sections.Tables("Sections").Rows
-                        If IsDBNull(dr("SId")) Then
+                        If dr.RowState <> DataRowState.Deleted AndAlso IsDBNull(dr("SId")) Then
                             dr("SId") = NewSId
                         End If
                     Next
 
                     ' Subject rows receive the same SId so they link to the newly created section.
                     For Each dr As DataRow In Sections.Tables("Subjects").Rows
-                        If IsDBNull(dr("SId")) Then
+                        If dr.RowState <> DataRowState.Deleted AndAlso IsDBNull(dr("SId")) Then
                             dr("SId") = NewSId
                         End If
                     Next
