@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Static entry points for the master subject list. Each call uses a new Subject instance.
 ''' </summary>
-Public Class SubjectClass
+Partial Public Class SubjectClass
     Public Shared Function Insert(ByVal Pro As SubjectProperty) As Integer
         Return New Subject().Insert(Pro)
     End Function
