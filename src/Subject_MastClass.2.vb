@@ -2,7 +2,7 @@
 ''' Static entry points for subjects assigned to a class and medium. Each call uses a fresh
 ''' Subject_Mast, so no state carries between calls.
 ''' </summary>
-Public Class Subject_MastClass
+Partial Public Class Subject_MastClass
 
 
     Public Shared Function Insert(ByVal myProperties As Subject_MastClass_Properties) As Integer
