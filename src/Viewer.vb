@@ -165,20 +165,24 @@ Public Class Viewer
     End Sub
 
 
-    Private Sub Viewer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Viewer_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim lbl As System.Windows.Forms.Control
         Dim ctrlPanel As System.Windows.Forms.Panel
 
         ctrlPanel = CType(Me, System.Windows.Forms.Panel)
 
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(m_pen), 0, 0, ctrlPanel.Size.Width - 1, ctrlPanel.Size.Height - 1)
+        Using p As New System.Drawing.Pen(m_pen)
+            e.Graphics.DrawRectangle(p, 0, 0, ctrlPanel.Size.Width - 1, ctrlPanel.Size.Height - 1)
+        End Using
         ' The highlight is whatever label sits at m_Point. With no images there is none, and only
         ' the border is drawn.
         lbl = CType(ctrlPanel.GetChildAtPoint(m_Point), System.Windows.Forms.Label)
         If lbl Is Nothing Then Exit Sub
         ' A 5-pixel margin: a label at (10,10) sized 80x60 gets a frame at (5,5) sized 90x70.
         ' Spacing under 5 lets frames overlap neighbours.
-        e.Graphics.DrawRectangle(New System.Drawing.Pen(Me.m_pen), lbl.Location.X - 5, lbl.Location.Y - 5, lbl.Width + 10, lbl.Height + 10)
+        Using p As New System.Drawing.Pen(Me.m_pen)
+            e.Graphics.DrawRectangle(p, lbl.Location.X - 5, lbl.Location.Y - 5, lbl.Width + 10, lbl.Height + 10)
+        End Using
         ' Taking focus keeps the arrow and menu keys going to OnKeyDown.
         Me.Focus()
     End Sub
@@ -240,8 +244,8 @@ Public Class Viewer
         End If
         If e.KeyValue = 40 Then
             Dim x As Int16
-            ' Down steps five labels forward, which is exactly one row only when Columns is 5.
-            For x = 1 To 5
+            ' Down steps Columns labels forward, which is exactly one row.
+            For x = 1 To Columns
                 myLbl = CType(Me.GetNextControl(myLbl, True), System.Windows.Forms.Label)
 
             Next
@@ -257,7 +261,7 @@ Public Class Viewer
         End If
         If e.KeyValue = 38 Then
             Dim x As Int16
-            For x = 1 To 5
+            For x = 1 To Columns
                 myLbl = CType(Me.GetNextControl(myLbl, False), System.Windows.Forms.Label)
             Next
 
