@@ -50,88 +50,92 @@ Public Class ZipClass
         Dim sDirectory As String = sSourceDir
         Dim aFiles(0) As String
 
-        Dim fileEntry As FileStream
+        Dim fileEntry As FileStream = Nothing
         Dim Buffer() As Byte
         Dim theEntry As ZipEntry
 
         Dim sFile As String
 
         strmZipOutputStream = New ZipOutputStream(File.Create(sFileName))
-        ' Compression level on SharpZipLib's 0 to 9 scale.
-        strmZipOutputStream.SetLevel(6)
+        Try
+            ' Compression level on SharpZipLib's 0 to 9 scale.
+            strmZipOutputStream.SetLevel(6)
 
-        'get available files
-        GetSubDirectories(aFiles, sSourceDir)
+            'get available files
+            GetSubDirectories(aFiles, sSourceDir)
 
-        'add to zip
-        For Each aTemp In aFiles
+            'add to zip
+            For Each aTemp In aFiles
 
-            ' Skips the trailing empty slot left by GetSubDirectories.
-            If Not aTemp Is Nothing Then
-                ' A file directly under sSourceDir becomes a bare name. Only such top-level
-                ' names can equal the skip list below, because nested files keep their folder
-                ' prefix.
-                sFile = aTemp.Replace(sSourceDir + Path.DirectorySeparatorChar, "")
+                ' Skips the trailing empty slot left by GetSubDirectories.
+                If Not aTemp Is Nothing Then
+                    ' A file directly under sSourceDir becomes a bare name. Only such top-level
+                    ' names can equal the skip list below, because nested files keep their folder
+                    ' prefix.
+                    sFile = aTemp.Replace(sSourceDir + Path.DirectorySeparatorChar, "")
 
-                'avoid some files
-                If Not ((sFile = "AxInterop.ShockwaveFlashObjects.dll") Or _
-                    (sFile = "Boot.UI.dll") Or _
-                    (sFile = "ColorPicker.ico") Or _
-                    (sFile = "Eraser.ico") Or _
-                    (sFile = "Example1.doc") Or _
-                    (sFile = "~$ample1") Or _
-                    (sFile = "fsButton.pdb") Or _
-                    (sFile = "fsButton.dll") Or _
-                    (sFile = "Gios.Word.dll") Or _
-                    (sFile = "ICSharpCode.SharpZipLib.dll") Or _
-                    (sFile = "Interop.ShockwaveFlashObjects.dll") Or _
-                    (sFile = "NETXP.Components.Extenders.xml") Or _
-                    (sFile = "NETXP.Components.Extenders.dll") Or _
-                    (sFile = "NETXP.Controls.Bars.xml") Or _
-                    (sFile = "NETXP.Controls.Bars.dll") Or _
-                    (sFile = "NETXP.Library.xml") Or _
-                    (sFile = "NETXP.Library.dll") Or _
-                    (sFile = "NETXP.Win32.dll") Or _
-                    (sFile = "QuestionBank.exe") Or _
-                    (sFile = "QuestionBank.pdb") Or _
-                    (sFile = "QuestionBank.xml") Or _
-                    (sFile = "QuestionBank.vshost.exe") Or _
-                    (sFile = "renlelia.bmp") Or _
-                    (sFile = "SPB.dll")) Then
+                    'avoid some files
+                    If Not ((sFile = "AxInterop.ShockwaveFlashObjects.dll") Or _
+                        (sFile = "Boot.UI.dll") Or _
+                        (sFile = "ColorPicker.ico") Or _
+                        (sFile = "Eraser.ico") Or _
+                        (sFile = "Example1.doc") Or _
+                        (sFile = "~$ample1") Or _
+                        (sFile = "fsButton.pdb") Or _
+                        (sFile = "fsButton.dll") Or _
+                        (sFile = "Gios.Word.dll") Or _
+                        (sFile = "ICSharpCode.SharpZipLib.dll") Or _
+                        (sFile = "Interop.ShockwaveFlashObjects.dll") Or _
+                        (sFile = "NETXP.Components.Extenders.xml") Or _
+                        (sFile = "NETXP.Components.Extenders.dll") Or _
+                        (sFile = "NETXP.Controls.Bars.xml") Or _
+                        (sFile = "NETXP.Controls.Bars.dll") Or _
+                        (sFile = "NETXP.Library.xml") Or _
+                        (sFile = "NETXP.Library.dll") Or _
+                        (sFile = "NETXP.Win32.dll") Or _
+                        (sFile = "QuestionBank.exe") Or _
+                        (sFile = "QuestionBank.pdb") Or _
+                        (sFile = "QuestionBank.xml") Or _
+                        (sFile = "QuestionBank.vshost.exe") Or _
+                        (sFile = "renlelia.bmp") Or _
+                        (sFile = "SPB.dll")) Then
 
-                    'open the file
-                    fileEntry = File.OpenRead(aTemp)
+                        'open the file
+                        fileEntry = File.OpenRead(aTemp)
 
-                    'load file to buffer
-                    ReDim Buffer(CInt(fileEntry.Length - 1))
-                    fileEntry.Read(Buffer, 0, Buffer.Length)
+                        'load file to buffer
+                        ReDim Buffer(CInt(fileEntry.Length - 1))
+                        fileEntry.Read(Buffer, 0, Buffer.Length)
 
-                    'the File Entry name 
-                    'wihout this you will loose your heirarchy
-                    'and when you unzip all the files will be in 1 directory
-                    theEntry = New ZipEntry(sFile)
-                    ' Every entry is stamped with the time of the backup, not the file's own
-                    ' time.
-                    theEntry.DateTime = Date.Now
-                    theEntry.Size = fileEntry.Length
+                        'the File Entry name 
+                        'wihout this you will loose your heirarchy
+                        'and when you unzip all the files will be in 1 directory
+                        theEntry = New ZipEntry(sFile)
+                        ' Every entry is stamped with the time of the backup, not the file's own
+                        ' time.
+                        theEntry.DateTime = Date.Now
+                        theEntry.Size = fileEntry.Length
 
-                    'close up the file
-                    fileEntry.Close()
+                        'close up the file
+                        fileEntry.Close()
 
-                    'have to get a crc value to store in the zip
-                    objCrc32.Reset()
-                    objCrc32.Update(Buffer)
-                    theEntry.Crc = objCrc32.Value
+                        'have to get a crc value to store in the zip
+                        objCrc32.Reset()
+                        objCrc32.Update(Buffer)
+                        theEntry.Crc = objCrc32.Value
 
-                    'put this new file into the zip
-                    strmZipOutputStream.PutNextEntry(theEntry)
-                    strmZipOutputStream.Write(Buffer, 0, Buffer.Length)
+                        'put this new file into the zip
+                        strmZipOutputStream.PutNextEntry(theEntry)
+                        strmZipOutputStream.Write(Buffer, 0, Buffer.Length)
+                    End If
                 End If
-            End If
-        Next
+            Next
 
-        strmZipOutputStream.Finish()
-        strmZipOutputStream.Close()
+            strmZipOutputStream.Finish()
+        Finally
+            If fileEntry IsNot Nothing Then fileEntry.Close()
+            strmZipOutputStream.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -197,49 +201,56 @@ Public Class ZipClass
     Public Shared Sub UnzipData(ByVal sFileName As String, ByVal sDirName As String)
 
         Dim zipStream As New ZipInputStream(File.OpenRead(sFileName))
-        Dim theEntry As ZipEntry
-        Dim sDirectory As String = sDirName
-        ' An empty target folder resolves to the current directory.
-        Dim baseDirectory As String = Path.GetFullPath(If(sDirName = String.Empty, "." & "\", sDirName))
-        theEntry = zipStream.GetNextEntry()
-
-        While Not IsNothing(theEntry)
-
-            Dim directoryName As String = Path.GetDirectoryName(theEntry.Name)
-            Dim fileName As String = Path.GetFileName(theEntry.Name)
-
-            Dim entryDirectory As String = sDirectory
-            If directoryName <> String.Empty Then entryDirectory = sDirName & directoryName & "\"
-
-            ' Entries whose resolved path does not lie below baseDirectory are passed over
-            ' without being written.
-            If IsWithinDirectory(baseDirectory, entryDirectory & fileName) Then
-                'create the directory
-                sDirectory = entryDirectory
-                Directory.CreateDirectory(sDirectory)
-
-                Dim streamWriter As FileStream = File.Create(sDirectory & fileName)
-
-                Dim size As Integer = 2048
-                ' The VB bound 2048 gives 2049 bytes. Read returns 0 at the end of the current
-                ' entry, which ends the copy.
-                Dim data(2048) As Byte
-                While True
-                    size = zipStream.Read(data, 0, data.Length)
-                    If size > 0 Then
-                        streamWriter.Write(data, 0, size)
-                    Else
-                        Exit While
-                    End If
-                End While
-
-                streamWriter.Close()
-            End If
-
+        Dim streamWriter As FileStream = Nothing
+        Try
+            Dim theEntry As ZipEntry
+            Dim sDirectory As String = sDirName
+            ' An empty target folder resolves to the current directory.
+            Dim baseDirectory As String = Path.GetFullPath(If(sDirName = String.Empty, "." & "\", sDirName))
             theEntry = zipStream.GetNextEntry()
-        End While
 
-        zipStream.Close()
+            While Not IsNothing(theEntry)
+
+                Dim directoryName As String = Path.GetDirectoryName(theEntry.Name)
+                Dim fileName As String = Path.GetFileName(theEntry.Name)
+
+                Dim entryDirectory As String = sDirName
+                If directoryName <> String.Empty Then entryDirectory = sDirName & directoryName & "\"
+
+                ' Entries whose resolved path does not lie below baseDirectory are passed over
+                ' without being written.
+                If IsWithinDirectory(baseDirectory, entryDirectory & fileName) Then
+                    'create the directory
+                    sDirectory = entryDirectory
+                    Directory.CreateDirectory(sDirectory)
+
+                    If fileName <> String.Empty Then
+                        streamWriter = File.Create(sDirectory & fileName)
+
+                        Dim size As Integer = 2048
+                        ' The VB bound 2048 gives 2049 bytes. Read returns 0 at the end of the current
+                        ' entry, which ends the copy.
+                        Dim data(2048) As Byte
+                        While True
+                            size = zipStream.Read(data, 0, data.Length)
+                            If size > 0 Then
+                                streamWriter.Write(data, 0, size)
+                            Else
+                                Exit While
+                            End If
+                        End While
+
+                        streamWriter.Close()
+                    End If
+                End If
+
+                theEntry = zipStream.GetNextEntry()
+            End While
+
+        Finally
+            If streamWriter IsNot Nothing Then streamWriter.Close()
+            zipStream.Close()
+        End Try
 
     End Sub
 
