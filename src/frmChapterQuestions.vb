@@ -43,6 +43,9 @@ Public Class frmChapterQuestions
         ' Hidden while hundreds of boxes may be added, then shown once, so the panel does not
         ' repaint after every row.
         pnlControls.Visible = False
+        Do While pnlControls.Controls.Count > 0
+            pnlControls.Controls(0).Dispose()
+        Loop
         pnlControls.Controls.Clear()
 
         myQuestions = QuestionsClass.FindQuestionsByKeyword(MediumComboBox.SelectedValue, StandardComboBox.SelectedValue, _
