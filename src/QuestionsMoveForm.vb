@@ -35,28 +35,30 @@ Public Class QuestionsMoveForm
         ' while the query runs.
         Me.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
+        Try
+            Application.DoEvents()
 
-        myY = 0
+            myY = 0
 
-        pnlControls.Visible = False
-        For idx As Integer = pnlControls.Controls.Count - 1 To 0 Step -1
-            pnlControls.Controls(idx).Dispose()
-        Next
-        pnlControls.Controls.Clear()
-        m_QHeadings.Clear()
+            pnlControls.Visible = False
+            For idx As Integer = pnlControls.Controls.Count - 1 To 0 Step -1
+                pnlControls.Controls(idx).Dispose()
+            Next
+            pnlControls.Controls.Clear()
+            m_QHeadings.Clear()
 
-        myUniqueId = 1
+            myUniqueId = 1
 
-        myQuestions = QuestionsClass.FindQuestionsByKeyword(MediumComboBox.SelectedValue, StandardComboBox.SelectedValue, SubjectComboBox.SelectedValue, ChapterComboBox.SelectedValue, TopicComboBox.SelectedValue, QuestionTypeComboBox.SelectedValue, "")
-        myQuestions.Columns.Add("Given", GetType(String))
-        FindFiles(myQuestions)
+            myQuestions = QuestionsClass.FindQuestionsByKeyword(MediumComboBox.SelectedValue, StandardComboBox.SelectedValue, SubjectComboBox.SelectedValue, ChapterComboBox.SelectedValue, TopicComboBox.SelectedValue, QuestionTypeComboBox.SelectedValue, "")
+            myQuestions.Columns.Add("Given", GetType(String))
+            FindFiles(myQuestions)
+        Finally
+            pnlControls.Visible = True
+            pnlSecond.Visible = True
 
-        pnlControls.Visible = True
-        pnlSecond.Visible = True
-
-        Me.Enabled = True
-        Me.Cursor = Cursors.Default
+            Me.Enabled = True
+            Me.Cursor = Cursors.Default
+        End Try
 
         ' The menu is rebuilt on every Show from the current medium and subject. The type being
         ' shown is left out, each entry carries the target type id in its Tag, and each is

@@ -38,24 +38,27 @@ Public Class frmChapterQuestions
         ' rebuilt.
         Me.Enabled = False
 
-        myY = 0
-        myNo = 0
-        ' Hidden while hundreds of boxes may be added, then shown once, so the panel does not
-        ' repaint after every row.
-        pnlControls.Visible = False
-        Do While pnlControls.Controls.Count > 0
-            pnlControls.Controls(0).Dispose()
-        Loop
-        pnlControls.Controls.Clear()
+        Try
+            myY = 0
+            myNo = 0
+            ' Hidden while hundreds of boxes may be added, then shown once, so the panel does not
+            ' repaint after every row.
+            pnlControls.Visible = False
+            Do While pnlControls.Controls.Count > 0
+                pnlControls.Controls(0).Dispose()
+            Loop
+            pnlControls.Controls.Clear()
 
-        myQuestions = QuestionsClass.FindQuestionsByKeyword(MediumComboBox.SelectedValue, StandardComboBox.SelectedValue, _
-                SubjectComboBox.SelectedValue, ChapterComboBox.SelectedValue, TopicComboBox.SelectedValue, QuestionTypeComboBox.SelectedValue, "")
+            myQuestions = QuestionsClass.FindQuestionsByKeyword(MediumComboBox.SelectedValue, StandardComboBox.SelectedValue, _
+                    SubjectComboBox.SelectedValue, ChapterComboBox.SelectedValue, TopicComboBox.SelectedValue, QuestionTypeComboBox.SelectedValue, "")
 
-        FindFiles(myQuestions)
-        pnlControls.Visible = True
-        lblQuestions.Text = "Q.Nos: " & CStr(myNo)
-        Me.Cursor = Cursors.Default
-        Me.Enabled = True
+            FindFiles(myQuestions)
+            lblQuestions.Text = "Q.Nos: " & CStr(myNo)
+        Finally
+            pnlControls.Visible = True
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+        End Try
     End Sub
 
     Private Sub FindFiles(ByVal myQuestions As DataTable)

@@ -33,21 +33,27 @@ Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.Eve
         Me.Cursor = Cursors.WaitCursor
         ' Disabling the form blocks input and repeat clicks while the list is rebuilt.
         Me.Enabled = False
-        ' Layout offset and count restart because the panel is emptied below.
-        myY = 0
-        myQuestionNo = 0
-        ' The panel is hidden while rows are cleared and added, and shown again when all rows are
-        ' in place.
-        pnlControls.Visible = False
-        pnlControls.Controls.Clear()
-        Dim myQuestions As DataTable
-        myQuestions = QuestionsClass.FindQuestionsByKeyword(MediumComboBox.SelectedValue, StandardComboBox.SelectedValue, SubjectComboBox.SelectedValue, ChapterComboBox.SelectedValue, TopicComboBox.SelectedValue, QuestionTypeComboBox.SelectedValue, richTextBoxEx1.Text)
-        FindFiles(myQuestions)
+        Try
+            ' Layout offset and count restart because the panel is emptied below.
+            myY = 0
+            myQuestionNo = 0
+            ' The panel is hidden while rows are cleared and added, and shown again when all rows are
+            ' in place.
+            pnlControls.Visible = False
+            For i As Integer = pnlControls.Controls.Count - 1 To 0 Step -1
+                pnlControls.Controls(i).Dispose()
+            Next
+            pnlControls.Controls.Clear()
+            Dim myQuestions As DataTable
+            myQuestions = QuestionsClass.FindQuestionsByKeyword(MediumComboBox.SelectedValue, StandardComboBox.SelectedValue, SubjectComboBox.SelectedValue, ChapterComboBox.SelectedValue, TopicComboBox.SelectedValue, QuestionTypeComboBox.SelectedValue, richTextBoxEx1.Text)
+            FindFiles(myQuestions)
 
-        pnlControls.Visible = True
-        lblQuestions.Text = "Q.Nos: " & CStr(myQuestionNo)
-        Me.Cursor = Cursors.Default
-        Me.Enabled = True
+            lblQuestions.Text = "Q.Nos: " & CStr(myQuestionNo)
+        Finally
+            pnlControls.Visible = True
+            Me.Cursor = Cursors.Default
+            Me.Enabled = True
+        End Try
 End Sub
 
     Private Sub FindFiles(ByVal myQuestions As DataTable)
