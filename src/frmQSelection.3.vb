@@ -47,38 +47,44 @@ Partial Public Class frmQSelection
         ' another load.
         Me.Enabled = False
         Me.Cursor = Cursors.WaitCursor
-        Application.DoEvents()
-        myY = 0
-        pnlControls.Visible = False
-        pnlControls.Controls.Clear()
-        m_QHeadings.Clear()
-        PagesPanel.Visible = True
-        FindFiles()
-        ' This is reset after FindFiles, so the count from drawing the first page is dropped.
-        myUniqueId = 1
-        pnlControls.Visible = True
-        pnlFirst.Visible = False
-        pnlSecond.Visible = True
-        SimpleTabControl1.Visible = False
-        DataGridView1.Visible = True
-        ' After a search the grid shows only columns 0, 1, 4 and 9.
-        DataGridView1.Location = New Point(8, 595)
-        DataGridView1.Columns(0).Visible = True
-        DataGridView1.Columns(1).Visible = True
-        DataGridView1.Columns(2).Visible = False
-        DataGridView1.Columns(3).Visible = False
-        DataGridView1.Columns(4).Visible = True
-        DataGridView1.Columns(5).Visible = False
-        DataGridView1.Columns(6).Visible = False
-        DataGridView1.Columns(7).Visible = False
-        DataGridView1.Columns(8).Visible = False
-        DataGridView1.Columns(9).Visible = True
+        Try
+            Application.DoEvents()
+            myY = 0
+            pnlControls.Visible = False
+            Do While pnlControls.Controls.Count > 0
+                pnlControls.Controls(0).Dispose()
+            Loop
+            pnlControls.Controls.Clear()
+            m_QHeadings.Clear()
+            PagesPanel.Visible = True
+            FindFiles()
+            ' This is reset after FindFiles, so the count from drawing the first page is dropped.
+            myUniqueId = 1
+            pnlControls.Visible = True
+            pnlFirst.Visible = False
+            pnlSecond.Visible = True
+            SimpleTabControl1.Visible = False
+            DataGridView1.Visible = True
+            ' After a search the grid shows only columns 0, 1, 4 and 9.
+            DataGridView1.Location = New Point(8, 595)
+            DataGridView1.Columns(0).Visible = True
+            DataGridView1.Columns(1).Visible = True
+            DataGridView1.Columns(2).Visible = False
+            DataGridView1.Columns(3).Visible = False
+            DataGridView1.Columns(4).Visible = True
+            DataGridView1.Columns(5).Visible = False
+            DataGridView1.Columns(6).Visible = False
+            DataGridView1.Columns(7).Visible = False
+            DataGridView1.Columns(8).Visible = False
+            DataGridView1.Columns(9).Visible = True
 
-        DataGridView1.Size = New Size(468, 115)
-        pbQuestion.Visible = False
-        pbQuestion.Value = 0
-        Me.Enabled = True
-        Me.Cursor = Cursors.Default
+            DataGridView1.Size = New Size(468, 115)
+            pbQuestion.Visible = False
+            pbQuestion.Value = 0
+        Finally
+            Me.Enabled = True
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub FindFiles_Auto()
@@ -162,8 +168,8 @@ ANo:
         ' For example, 25 questions at 10 per page gives "2.5", which becomes 3 pages, while 20
         ' gives "2", which stays 2.
         Dim MyPages As Integer = 0
-        If Pages.ToString.Contains(".") = True Then
-            MyPages = Convert.ToInt32(Pages.ToString.Substring(0, Pages.ToString.IndexOf(".")))
+        If Pages.ToString(System.Globalization.CultureInfo.InvariantCulture).Contains(".") = True Then
+            MyPages = Convert.ToInt32(Pages.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(0, Pages.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf(".")))
             MyPages = MyPages + 1
         Else
             MyPages = Convert.ToInt32(Pages)
@@ -232,6 +238,9 @@ ANo:
         Dim Rno As Integer
         Rno = 1
         myHeight = 35
+        Do While pnlControls.Controls.Count > 0
+            pnlControls.Controls(0).Dispose()
+        Loop
         pnlControls.Controls.Clear()
         Dim NoofQuestions As Integer = myQuestions.Select("Page=" & PageNo & "").Length()
         ' Pages with fewer than 12 questions share 560 px evenly, e.g. 8 questions give 70 px

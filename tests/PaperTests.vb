@@ -123,6 +123,21 @@ Public Class PaperTests
             Next
             Assert.Equal({"8 x 5 = 40", "3 x 3 = 9"}, {CStr(f.DataGridView1.Rows(0).Cells(8).Value), CStr(f.DataGridView1.Rows(1).Cells(8).Value)})
             Assert.Equal("49", f.TotalMarksTextBox.Text)
+            ' Where the decimal separator is a comma, the six questions at five a page still get
+            ' two pages.
+            Run(f, "cmbBoard_SelectedIndexChanged", f, EventArgs.Empty)
+            f.StandardComboBox.SelectedValue = id("C")
+            Run(f, "cmbStandard_SelectedIndexChanged", f, EventArgs.Empty)
+            f.SubjectsListView.Items(0).Checked = True
+            f.QuestionsPerPageTextBox.Text = "5"
+            Dim culture As Globalization.CultureInfo = Globalization.CultureInfo.CurrentCulture
+            Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Try
+                Run(f, "btnSearch_Click", f, EventArgs.Empty)
+            Finally
+                Globalization.CultureInfo.CurrentCulture = culture
+            End Try
+            Assert.Equal(2, f.PagesFlowLayoutPanel.Controls.Count)
         End Using
     End Sub
 
