@@ -161,7 +161,7 @@ Partial Public Class frmQSelection
                     End If
 
                     ' set default value for selected questions
-                    If IsDBNull(DataGridView1.Item(2, i).Value) Then DataGridView1.Item(2, i).Value = 0
+                    If IsDBNull(DataGridView1.Item(4, i).Value) Then DataGridView1.Item(4, i).Value = 0
 
                     If DataGridView1.Item(1, i).Value = DataGridView1.Item(4, i).Value Then
                         MessageBox.Show("Questions Selection Completed", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
