@@ -147,7 +147,7 @@ Partial Public Class frmQSelection
         Next
         ' The ungrouped section row is removed only after at least one group row has replaced it.
         ' Cancelling the dialog leaves the grid unchanged.
-        If Added Then myDataTable.Rows.RemoveAt(MyDatagrid1.CurrentRow.Index)
+        If Added Then myDataTable.Rows.Remove(CType(MyDatagrid1.CurrentRow.DataBoundItem, DataRowView).Row)
 
     End Sub
 
@@ -169,13 +169,14 @@ Partial Public Class frmQSelection
                 NewRow.Item(3) = 0
                 NewRow.Item(4) = 0
                 NewRow.Item(5) = (MyRow(0).Item(5))
+                NewRow.Item(6) = (MyRow(0).Item(6))
                 myDataTable.Rows.Add(NewRow)
                 MyRow(0).Delete()
             End If
 
         Else
             ' Other groups of the section remain, so only the current row goes.
-            myDataTable.Rows.RemoveAt(DataGridView1.CurrentRow.Index)
+            myDataTable.Rows.Remove(CType(DataGridView1.CurrentRow.DataBoundItem, DataRowView).Row)
         End If
 
     End Sub
