@@ -8,6 +8,8 @@ Imports System.IO
 Partial Public Class frmQSelection
     Inherits System.Windows.Forms.Form
 
+    Private mPaperExported As Boolean = False
+
 
     Private Sub lblSecondNext_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblSecondNext.LinkClicked
         Try
@@ -68,6 +70,7 @@ Partial Public Class frmQSelection
     End Sub
 
     Private Sub ExportToWord(ByVal Export As Boolean)
+        mPaperExported = False
         If Check_Questions() = True Then
             Exit Sub
         End If
@@ -120,6 +123,7 @@ Partial Public Class frmQSelection
             .FileName = FileName
         End With
         Previous_PapersClass.Insert_QuestionPaper(Values)
+        mPaperExported = True
     End Sub
 
     ''' <summary>
@@ -193,13 +197,16 @@ Partial Public Class frmQSelection
     End Sub
 
     Private Sub llblExport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblExport.LinkClicked
-        Me.Enabled = False
-        Me.Cursor = Cursors.WaitCursor
-        ' The previous-paper copy is made only after ExportToWord has returned.
-        ExportToWord(True)
-        SelectedPaperSave()
-        Me.Enabled = True
-        Me.Cursor = Cursors.Default
+        Try
+            Me.Enabled = False
+            Me.Cursor = Cursors.WaitCursor
+            ' The previous-paper copy is made only after ExportToWord has returned.
+            ExportToWord(True)
+            If mPaperExported Then SelectedPaperSave()
+        Finally
+            Me.Enabled = True
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>
@@ -276,7 +283,7 @@ Partial Public Class frmQSelection
     End Sub
 
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        If IsDBNull(DataGridView1.Item(1, e.RowIndex).Value) Or IsDBNull(DataGridView1.Item(3, e.RowIndex)) Or IsDBNull(DataGridView1.Item(4, e.RowIndex).Value) Then
+        If IsDBNull(DataGridView1.Item(1, e.RowIndex).Value) Or IsDBNull(DataGridView1.Item(2, e.RowIndex).Value) Or IsDBNull(DataGridView1.Item(3, e.RowIndex).Value) Then
             DataGridView1.Item(8, e.RowIndex).Value = ""
         Else
             Dim total As Double
@@ -329,7 +336,7 @@ Partial Public Class frmQSelection
 
     Private Sub TopicComboBox_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles TopicComboBox.SelectionChangeCommitted
         If myQuestions Is Nothing Then Exit Sub
-        If Val(QuestionsPerPageTextBox.Text) > 0 Then
+        If Val(QuestionsPerPageTextBox.Text) >= 1 Then
             Dim dRows() As DataRow
             ' Every question's page is cleared before paging again, so rows that the current
             ' filter leaves out keep no page number from an earlier run.
@@ -351,7 +358,7 @@ Partial Public Class frmQSelection
             Else
                 dRows = myQuestions.Select("TopicId=" & Convert.ToInt32(TopicComboBox.SelectedValue) & "")
             End If
-            Dim NoOfRows As Integer = Convert.ToInt32(QuestionsPerPageTextBox.Text)
+            Dim NoOfRows As Integer = CInt(Int(Val(QuestionsPerPageTextBox.Text)))
             Dim PaperCount As Double
             ' Up to NoOfRows questions, including none at all, still make one page, so at least
             ' one page button is always created.
@@ -365,8 +372,8 @@ Partial Public Class frmQSelection
             ' Rounds the page count up by keeping the digits before the decimal point and adding
             ' one, so 25 questions at 10 per page give 2.5 and then 3 pages. A whole quotient such
             ' as 20 / 10 = 2 goes to the Else branch and stays 2.
-            If PaperCount.ToString.Contains(".") = True Then
-                PageCount = PaperCount.ToString.Substring(0, PaperCount.ToString.IndexOf("."))
+            If PaperCount <> Math.Floor(PaperCount) Then
+                PageCount = CInt(Math.Floor(PaperCount))
                 PageCount = PageCount + 1
 
             Else
