@@ -41,11 +41,14 @@ Partial Public Class frmQSelection
         ' Single quotes are doubled so the save name can be embedded in the DataTable filter
         ' expression.
         mySelect = xmlSet.Tables("SaveNames").Select("SaveName='" + mSaveName.Replace("'", "''") + "'")
-        ' When the save name already exists, each grid section either updates the stored row with
-        ' the same SectionName or is appended. No stored row is removed here.
+        ' When the save name already exists, its stored rows are removed first and each grid
+        ' section is then written again.
         If mySelect.Length > 0 Then 'If exiting then overwrite
             Dim mDataRow As DataRow
             Dim myRows() As DataRow
+            For Each mDataRow In mySelect
+                mDataRow.Delete()
+            Next
             For Each mDataRow In myDataSet.Tables(0).Rows
                 myRows = xmlSet.Tables("SaveNames").Select("SectionName='" & mDataRow("SectionName").ToString().Replace("'", "''") & "' and SaveName='" & mSaveName.Replace("'", "''") & "'")
                 If myRows.Length = 0 Then
@@ -250,7 +253,7 @@ Partial Public Class frmQSelection
                 ' A non-zero subject id restricts the rows to that subject.
                 foundrows = myQuestions.Select("SubjectId=" & Convert.ToInt32(SubjectSelComboBox.SelectedValue) & "")
             End If
-            Dim Number As Integer = Convert.ToInt32(QuestionsPerPageTextBox.Text)
+            Dim Number As Integer = CInt(Math.Ceiling(Val(QuestionsPerPageTextBox.Text)))
             Dim Pages As Double
             ' Page count is the ceiling of found/per-page. For 23 rows at 10 per page, 2.3 becomes
             ' 3 pages. For 20 rows, 2.0 prints as "2" and stays 2. Zero or up to 10 rows still
@@ -264,8 +267,8 @@ Partial Public Class frmQSelection
             Dim nopage As Integer = 0
             ' A fractional quotient is cut to its integer part and one page is added for the
             ' remainder.
-            If Pages.ToString.Contains(".") Then
-                nopage = Convert.ToInt32(Pages.ToString.Substring(0, Pages.ToString.IndexOf(".")))
+            If Pages <> Math.Floor(Pages) Then
+                nopage = Convert.ToInt32(Math.Floor(Pages))
                 nopage += 1
             Else
                 nopage = Convert.ToInt32(Pages)
@@ -337,7 +340,7 @@ Partial Public Class frmQSelection
             Else
                 foundrows = myQuestions.Select("ChapterId=" & Convert.ToInt32(ChapterSelComboBox.SelectedValue) & "")
             End If
-            Dim Number As Integer = Convert.ToInt32(QuestionsPerPageTextBox.Text)
+            Dim Number As Integer = CInt(Math.Ceiling(Val(QuestionsPerPageTextBox.Text)))
             ' Same ceiling rule as the subject filter: 23 rows at 10 per page give 3 pages.
             Dim Pages As Double
             If foundrows.Length > Number Then
@@ -347,8 +350,8 @@ Partial Public Class frmQSelection
             End If
             NoofQuestionsLabel.Text = "No of Questions: " & foundrows.Length
             Dim nopage As Integer = 0
-            If Pages.ToString.Contains(".") Then
-                nopage = Convert.ToInt32(Pages.ToString.Substring(0, Pages.ToString.IndexOf(".")))
+            If Pages <> Math.Floor(Pages) Then
+                nopage = Convert.ToInt32(Math.Floor(Pages))
                 nopage += 1
             Else
                 nopage = Convert.ToInt32(Pages)
