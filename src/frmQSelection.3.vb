@@ -176,6 +176,9 @@ ANo:
         End If
         '*************Create Page Navigation Buttons***********
         NoofQuestionsLabel.Text = "No of Questions: " & myQuestions.Rows.Count
+        Do While PagesFlowLayoutPanel.Controls.Count > 0
+            PagesFlowLayoutPanel.Controls(0).Dispose()
+        Loop
         PagesFlowLayoutPanel.Controls.Clear()
         '**************Fill All Pages-number****************
         Dim k As Integer = 0

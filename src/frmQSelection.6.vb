@@ -380,6 +380,9 @@ Partial Public Class frmQSelection
                 PageCount = Convert.ToInt32(PaperCount)
             End If
 
+            Do While PagesFlowLayoutPanel.Controls.Count > 0
+                PagesFlowLayoutPanel.Controls(0).Dispose()
+            Loop
             PagesFlowLayoutPanel.Controls.Clear()
             Dim i As Integer = 0
             For n As Integer = 1 To PageCount

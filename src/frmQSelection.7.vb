@@ -273,6 +273,9 @@ Partial Public Class frmQSelection
             Else
                 nopage = Convert.ToInt32(Pages)
             End If
+            Do While PagesFlowLayoutPanel.Controls.Count > 0
+                PagesFlowLayoutPanel.Controls(0).Dispose()
+            Loop
             PagesFlowLayoutPanel.Controls.Clear()
             Dim j As Integer = 0
             For i As Integer = 1 To nopage
@@ -356,6 +359,9 @@ Partial Public Class frmQSelection
             Else
                 nopage = Convert.ToInt32(Pages)
             End If
+            Do While PagesFlowLayoutPanel.Controls.Count > 0
+                PagesFlowLayoutPanel.Controls(0).Dispose()
+            Loop
             PagesFlowLayoutPanel.Controls.Clear()
             Dim j As Integer = 0
             For i As Integer = 1 To nopage

@@ -18,7 +18,7 @@ Partial Public Class frmQSelection
         ' With no item chosen there is no value to filter on, so the current pages are kept.
         If QuestionTypeComboBox.SelectedIndex < 0 Then Exit Sub
         ' A zero, blank or non-numeric page size leaves the current pages and buttons unchanged.
-        If Val(QuestionsPerPageTextBox.Text) > 0 Then
+        If Integer.TryParse(QuestionsPerPageTextBox.Text, noOfQuestionsPerPage) AndAlso noOfQuestionsPerPage > 0 Then
             ' Page numbers from the previous filtering are cleared first. Rows that do not match
             ' this time then stay DBNull instead of keeping an old page.
             For Each _dr In myQuestions.Rows
@@ -76,7 +76,6 @@ Partial Public Class frmQSelection
                     End If
                 End If
             End If
-            noOfQuestionsPerPage = Convert.ToInt32(QuestionsPerPageTextBox.Text)
             ' A result no larger than one page, including zero matches, still gives exactly one
             ' page.
             If selectedQuestions.Length > noOfQuestionsPerPage Then
@@ -86,14 +85,17 @@ Partial Public Class frmQSelection
             NoofQuestionsLabel.Text = "No of Questions: " & CStr(selectedQuestions.Length)
             noPages = 0
             ' Rounds the division up. With 23 questions and 5 per page, 4.6 becomes 4 and then 5
-            ' pages. An exact 20 / 5 stays 4. This relies on the current culture writing the
-            ' fractional part after a ".".
-            If pagesNo.ToString.Contains(".") Then
-                noPages = Convert.ToInt32(pagesNo.ToString.Substring(0, pagesNo.ToString.IndexOf(".")))
+            ' pages. An exact 20 / 5 stays 4. The invariant culture is used so the fractional part
+            ' always follows a ".".
+            If pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).Contains(".") Then
+                noPages = Convert.ToInt32(pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(0, pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf(".")))
                 noPages += 1
             Else : noPages = Convert.ToInt32(pagesNo)
             End If
             ' Buttons from the previous filtering are removed before new ones are added.
+            Do While PagesFlowLayoutPanel.Controls.Count > 0
+                PagesFlowLayoutPanel.Controls(0).Dispose()
+            Loop
             PagesFlowLayoutPanel.Controls.Clear()
             Dim c = 0
             For i = 1 To noPages
@@ -145,7 +147,7 @@ Partial Public Class frmQSelection
         If myQuestions Is Nothing Then Exit Sub
         If QPriorityComboBox.SelectedIndex < 0 Then Exit Sub
         ' A zero, blank or non-numeric page size leaves the current pages unchanged.
-        If Val(QuestionsPerPageTextBox.Text) > 0 Then
+        If Integer.TryParse(QuestionsPerPageTextBox.Text, noOfQuestionsPerPage) AndAlso noOfQuestionsPerPage > 0 Then
             For Each _dr In myQuestions.Rows
 
                 _dr("Page") = DBNull.Value
@@ -198,19 +200,22 @@ Partial Public Class frmQSelection
                     End If
                 End If
             End If
-            noOfQuestionsPerPage = Convert.ToInt32(QuestionsPerPageTextBox.Text)
             ' One page at minimum, even when nothing matches.
             If selectedQuestions.Length > noOfQuestionsPerPage Then
                 pagesNo = selectedQuestions.Length / noOfQuestionsPerPage
             Else : pagesNo = 1
             End If
+            NoofQuestionsLabel.Text = "No of Questions: " & CStr(selectedQuestions.Length)
             noPages = 0
             ' Ceiling by string. For example, 7 / 3 gives "2.33…", so the result is 3 pages.
-            If pagesNo.ToString.Contains(".") Then
-                noPages = Convert.ToInt32(pagesNo.ToString.Substring(0, pagesNo.ToString.IndexOf(".")))
+            If pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).Contains(".") Then
+                noPages = Convert.ToInt32(pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(0, pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf(".")))
                 noPages += 1
             Else : noPages = Convert.ToInt32(pagesNo)
             End If
+            Do While PagesFlowLayoutPanel.Controls.Count > 0
+                PagesFlowLayoutPanel.Controls(0).Dispose()
+            Loop
             PagesFlowLayoutPanel.Controls.Clear()
             Dim c = 0
             For i = 1 To noPages
