@@ -116,8 +116,8 @@ Partial Public Class frmQSelectionAuto
                         Exit Sub
                     End If
 
-                    ' A count of 0 also ends the whole run, not only this chapter.
-                    If CnoofQ - 1 < 0 Then Exit Sub
+                    ' A count of 0 skips only this chapter part.
+                    If CnoofQ - 1 < 0 Then Continue For
                     Dim RadInt() As Integer = GetRandomNos(dt.Rows.Count, CnoofQ - 1, dt)
                     For Each ch As Integer In RadInt
                         ' The filter is built by concatenation, so QId must be numeric.
@@ -131,10 +131,8 @@ Partial Public Class frmQSelectionAuto
                             Dim IsCont As Boolean = False
                             Dim c As Integer = 0
                             Do While Not IsCont
-                                ' Each retry makes a new generator, so retries within one
-                                ' millisecond draw the same number. After five misses the clashing
-                                ' question is added anyway, and Tables(1) can then hold a QNo
-                                ' twice.
+                                ' Each retry draws from the same generator. After five misses the
+                                ' first question not yet in Tables(1) is added, if there is one.
                                 Dim RadNo() As Integer = GetRandomNos(dt.Rows.Count, 0, dt)
                                 If myDataSet.Tables(1).Select("QNo=" & dt.Rows(RadNo(0) - 1).Item("QId") & "").Length = 0 Then
                                     Dim NewRow As DataRow = myDataSet.Tables(1).NewRow()
@@ -147,11 +145,16 @@ Partial Public Class frmQSelectionAuto
                                 End If
                                 c += 1
                                 If c = 5 Then
-                                    Dim NewRow As DataRow = myDataSet.Tables(1).NewRow()
-                                    NewRow("SectionName") = rw("SectionName")
-                                    NewRow("QNo") = dt.Rows(ch - 1).Item("QId")
-                                    NewRow("Path") = dt.Rows(ch - 1).Item("QId")
-                                    myDataSet.Tables(1).Rows.Add(NewRow)
+                                    For Each dtRow As DataRow In dt.Rows
+                                        If myDataSet.Tables(1).Select("QNo=" & dtRow.Item("QId") & "").Length = 0 Then
+                                            Dim NewRow As DataRow = myDataSet.Tables(1).NewRow()
+                                            NewRow("SectionName") = rw("SectionName")
+                                            NewRow("QNo") = dtRow.Item("QId")
+                                            NewRow("Path") = dtRow.Item("QId")
+                                            myDataSet.Tables(1).Rows.Add(NewRow)
+                                            Exit For
+                                        End If
+                                    Next
                                     Exit Do
                                 End If
                             Loop
@@ -164,9 +167,8 @@ Partial Public Class frmQSelectionAuto
     End Sub
     Private Function GetRandomNos(ByVal NoofQuestions As Integer, ByVal SelQuestions As Integer, ByVal dt As DataTable) As Integer()
         GetRandomNos = Nothing
-        ' Seeded from the current millisecond, so calls made within the same millisecond produce
-        ' the same sequence.
-        Dim objRadom As New System.Random(DateTime.Now.Millisecond)
+        ' Created once and reused, so successive calls continue one sequence.
+        Static objRadom As New System.Random()
         ReDim GetRandomNos(SelQuestions)
         Dim i As Integer = 0
         Dim num As Integer
@@ -248,7 +250,7 @@ Partial Public Class frmQSelectionAuto
                 Next
             Next
         End If
-        Me.ContextMenu1.Show(CType(Sender, Control), New Point(Sender.location.x + (Sender.width / 2), 0))
+        Me.ContextMenu1.Show(CType(Sender, Control), New Point(Sender.width / 2, 0))
     End Sub
 
     Private Sub Control_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

@@ -69,10 +69,11 @@ Public Class PaperTests
     <Fact>
     Public Sub AutoPaperKeepsPriorityTopicCountsAndTypesAndNeverRepeatsAQuestion()
         Dim id As Dictionary(Of String, Integer) = Bank()
-        Using f As frmQSelectionAuto = AutoForm(id, 2)
+        Using f As frmQSelectionAuto = AutoForm(id, 3)
             ' I: two High short ones of T1 (not c, Medium, nor d, objective). II: one High or Medium
-            ' short one of T1, which leaves only c, and one of T2, not f (Low).
-            Assert.Equal({"a b", "c e"}, Pick(f, id, {"2", "1", "T1,2"}, {"2", "1,2", "T1,1 T2,1"}))
+            ' short one of T1, which leaves only c, and one of T2, not f (Low). III: none of T1,
+            ' which does not end the pick, and one Low one of T2.
+            Assert.Equal({"a b", "c e", "f"}, Pick(f, id, {"2", "1", "T1,2"}, {"2", "1,2", "T1,1 T2,1"}, {"1", "3", "T1,0 T2,1"}))
         End Using
     End Sub
 
