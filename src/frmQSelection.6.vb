@@ -61,7 +61,7 @@ Partial Public Class frmQSelection
         If IsDBNull(DataGrid1.Item(DataGrid1.CurrentRowIndex, 1)) Or IsDBNull(DataGrid1.Item(DataGrid1.CurrentRowIndex, 3)) Or IsDBNull(DataGrid1.Item(DataGrid1.CurrentRowIndex, 4)) Then
             DataGrid1.Item(DataGrid1.CurrentRowIndex, 8) = ""
         Else
-            Dim total As Integer
+            Dim total As Double
             ' Marks = (column 1 - column 3) x column 4. Column 8 shows the working, for example
             ' "10 x 5 = 50".
             total = (Val(DataGrid1.Item(DataGrid1.CurrentRowIndex, 1)) - Val(DataGrid1.Item(DataGrid1.CurrentRowIndex, 3))) * Val(DataGrid1.Item(DataGrid1.CurrentRowIndex, 4))

@@ -92,7 +92,10 @@ Partial Public Class frmQSelectionAuto
         End Select
     End Function
 
+    Private m_SelectionReady As Boolean
+
     Private Sub lblFirstNext_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblFirstNext.LinkClicked
+        m_SelectionReady = False
         ' Checks run in this order and only the first missing field is reported.
         If MediumComboBox.SelectedIndex < 0 Then
             MessageBox.Show("Category should be selected", "", MessageBoxButtons.OK, MessageBoxIcon.Stop)
@@ -146,8 +149,11 @@ Partial Public Class frmQSelectionAuto
             chapValue = drSection("ChaptersValue")
             typeValue = drSection("QTypesValue")
             priorityValue = drSection("QPriorityValue")
-            ' Only Choice is checked for DBNull and defaults to 0; NoQ is converted directly.
-            noQuestions = Convert.ToInt32(drSection("NoQ"))
+            ' Choice and NoQ are checked for DBNull and default to 0.
+            noQuestions = 0
+            If (Not IsDBNull(drSection("NoQ"))) Then
+                noQuestions = Convert.ToInt32(drSection("NoQ"))
+            End If
             choice = 0
             If (Not IsDBNull(drSection("Choice"))) Then
                 choice = Convert.ToInt32(drSection("Choice"))
@@ -164,6 +170,7 @@ Partial Public Class frmQSelectionAuto
         Next
 
         FindFiles_Auto()
+        m_SelectionReady = True
     End Sub
 
     Private Sub lblSecondNext_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblSecondNext.LinkClicked
@@ -206,9 +213,9 @@ Partial Public Class frmQSelectionAuto
             IsDBNull(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 4)) Then
             Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 8) = ""
         Else
-            ' Val returns Double, and assigning it to an Integer rounds the product; e.g. (5 − 1)
+            ' Val returns Double, and the product is kept as a Double; e.g. (5 − 1)
             ' × 2.5 shows "4 x 2.5 = 10".
-            Dim nTot As Integer = (Val(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 1)) - Val(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 3))) * _
+            Dim nTot As Double = (Val(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 1)) - Val(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 3))) * _
                                     Val(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 4))
             Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 8) = (Val(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 1)) - Val(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 3))) & " x " & _
                                                             Val(Me.DataGrid1.Item(Me.DataGrid1.CurrentRowIndex, 4)) & " = " & nTot
@@ -284,11 +291,17 @@ Partial Public Class frmQSelectionAuto
     Private Sub llblExport_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblExport.LinkClicked
         ' Re-runs the selection so the exported paper reflects the current settings.
         lblFirstNext_LinkClicked(Nothing, Nothing)
-        Me.Enabled = False : Cursor = Cursors.WaitCursor
+        If Not m_SelectionReady Then Return
+        Try
+            Me.Enabled = False : Cursor = Cursors.WaitCursor
 
-        ExportToWord(True)
-        SelectedPaperSave()
-        Me.Enabled = True : Cursor = Cursors.Default
+            ExportToWord(True)
+            SelectedPaperSave()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+        Finally
+            Me.Enabled = True : Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub SelectedPaperSave()
@@ -321,7 +334,7 @@ Partial Public Class frmQSelectionAuto
     End Sub
 
     Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
-        If IsDBNull(DataGridView1.Item(1, e.RowIndex).Value) Or IsDBNull(DataGridView1.Item(3, e.RowIndex)) Or IsDBNull(DataGridView1.Item(4, e.RowIndex).Value) Then
+        If IsDBNull(DataGridView1.Item(1, e.RowIndex).Value) Or IsDBNull(DataGridView1.Item(2, e.RowIndex).Value) Or IsDBNull(DataGridView1.Item(3, e.RowIndex).Value) Then
             DataGridView1.Item(8, e.RowIndex).Value = ""
         Else
             ' Marks for this row are (cell 1 − cell 2) × cell 3, shown as text in cell 8; e.g. 10,
