@@ -61,7 +61,7 @@ Partial Public Class frmQSelectionAuto
                 Me.DataGridView1.CurrentRow.Cells(13).Value = myForm.ReturnQuery
                 Dim nRow As Integer
                 For nRow = 1 To Me.DataGridView1.RowCount - 1
-                    If Me.DataGridView1.Rows(nRow).Cells(13).Value = "" Then
+                    If IsDBNull(Me.DataGridView1.Rows(nRow).Cells(13).Value) OrElse Me.DataGridView1.Rows(nRow).Cells(13).Value = "" Then
                         Me.DataGridView1.Rows(nRow).Cells(13).Value = myForm.ReturnQueryNoQuestions
                     End If
                 Next nRow
@@ -73,7 +73,7 @@ Partial Public Class frmQSelectionAuto
         End If
         If e.ColumnIndex = 11 Then
             If Me.MediumComboBox.SelectedIndex < 0 Then Exit Sub
-            If Me.SubjectListView.CheckedItems.Count < 0 Then Exit Sub
+            If Me.SubjectListView.CheckedItems.Count = 0 Then Exit Sub
             Dim Subject As String = ""
             For Each Item As ListViewItem In Me.SubjectListView.CheckedItems
                 ' Unlike the chapters column, this quotes each item's Text, e.g. "'A','B'".
