@@ -12,21 +12,21 @@ Partial Public Class frmQuestionEditor
         Dim dwMask As Int32
         Dim wNumbering As Int16
         Dim wReserved As Int16
-        Dim dxStartIndent As IntPtr
-        Dim dxRightIndent As IntPtr
-        Dim dxOffset As IntPtr
+        Dim dxStartIndent As Int32
+        Dim dxRightIndent As Int32
+        Dim dxOffset As Int32
         Dim wAlignment As Int16
         Dim cTabCount As Int16
         ''' <summary>
         ''' rgxTabs must stay a fixed 32-element array, and no field may be added, removed or
         ''' reordered, because the control reads this structure by position.
         ''' </summary>
-        <MarshalAs(UnmanagedType.ByValArray, SizeConst:=32)> Dim rgxTabs() As IntPtr
+        <MarshalAs(UnmanagedType.ByValArray, SizeConst:=32)> Dim rgxTabs() As Int32
 
         ' PARAFORMAT2 from here onwards.
-        Dim dySpaceBefore As IntPtr
-        Dim dySpaceAfter As IntPtr
-        Dim dyLineSpacing As IntPtr
+        Dim dySpaceBefore As Int32
+        Dim dySpaceAfter As Int32
+        Dim dyLineSpacing As Int32
         Dim sStyle As Int16
         Dim bLineSpacingRule As Byte
         Dim bOutlineLevel As Byte
@@ -218,12 +218,12 @@ Partial Public Class frmQuestionEditor
             ' The mask limits the set message to line spacing, so the other paragraph values read
             ' back by the get message are not reapplied.
             pf.dwMask = &H100
-            ' Value is narrowed to a Byte with Visual Basic rounding, so 1 stays 1 and 1.5 becomes
-            ' 2.
-            pf.bLineSpacingRule = Value
+            ' Value is mapped to the rule code, so 1 gives 0 (single), 1.5 gives 1 and 2 gives
+            ' 2 (double).
+            pf.bLineSpacingRule = CByte((Value - 1) * 2)
             ' The rule alone decides the spacing here, so any explicit spacing height carried over
             ' from the get message is cleared.
-            pf.dyLineSpacing = IntPtr.Zero
+            pf.dyLineSpacing = 0
 
             ' Copy back the structure.
             ptr = New HandleRef(richTextBoxEx1, richTextBoxEx1.Handle)
@@ -234,8 +234,8 @@ Partial Public Class frmQuestionEditor
             ' Perform the required operation.
             SendMessage(ptr, EM_GETPARAFORMAT, 0, pf)
             pf.dwMask = &H100
-            pf.bLineSpacingRule = Value
-            pf.dyLineSpacing = IntPtr.Zero
+            pf.bLineSpacingRule = CByte((Value - 1) * 2)
+            pf.dyLineSpacing = 0
 
             ' Copy back the structure.
             ptr = New HandleRef(txtRichAnswer, txtRichAnswer.Handle)
@@ -274,7 +274,11 @@ Partial Public Class frmQuestionEditor
     End Sub
 
     Private Sub RTB_26_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB_26.Click
-        richTextBoxEx1.SelectedText = richTextBoxEx1.SelectedText.ToUpper()
+        If myMainEditor = True Then
+            richTextBoxEx1.SelectedText = richTextBoxEx1.SelectedText.ToUpper()
+        Else
+            txtRichAnswer.SelectedText = txtRichAnswer.SelectedText.ToUpper()
+        End If
 
     End Sub
 
@@ -351,9 +355,12 @@ Partial Public Class frmQuestionEditor
 
     Private Sub lstBlankQNos_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstBlankQNos.SelectedIndexChanged
 
+        If lstBlankQNos.SelectedIndex < 0 Then
+            Exit Sub
+        End If
         QNoTextBox.Text = lstBlankQNos.SelectedItem
-        lstBlankQNos.Items.Remove(lstBlankQNos.SelectedIndex)
-        If lstBlankQNos.Items.Count > 0 Then
+        lstBlankQNos.Items.RemoveAt(lstBlankQNos.SelectedIndex)
+        If lstBlankQNos.Items.Count = 0 Then
             lstBlankQNos.Visible = False
         End If
     End Sub
