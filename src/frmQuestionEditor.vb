@@ -75,10 +75,10 @@ Partial Public Class frmQuestionEditor
     Const BULLET_NUMBER As Int32 = 2
 
     ''' <summary>
-    ''' This evaluates to &amp;H300, so it contains the same &amp;H100 bit as PFM_LINESPACING, and
-    ''' any mask built from it carries that bit too.
+    ''' This evaluates to &amp;H2000, which shares no bit with PFM_LINESPACING, so a mask built
+    ''' from it carries only the numbering style bit.
     ''' </summary>
-    Public Const PFM_NUMBERINGSTYLE As Long = &H200 Or &H100
+    Public Const PFM_NUMBERINGSTYLE As Long = &H2000
     ''' <summary>
     ''' The L suffix makes this a Long with the value 32768.
     ''' </summary>
