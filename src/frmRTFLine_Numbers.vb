@@ -11,9 +11,9 @@ Public Class frmRTFLine_Numbers
         Public dwMask As Integer
         Public wNumbering As Short
         Public wReserved As Short
-        Public dxStartIndent As IntPtr
-        Public dxRightIndent As IntPtr
-        Public dxOffset As IntPtr
+        Public dxStartIndent As Integer
+        Public dxRightIndent As Integer
+        Public dxOffset As Integer
         Public wAlignment As Short
         Public cTabCount As Short
         ''' <summary>
@@ -21,11 +21,11 @@ Public Class frmRTFLine_Numbers
         ''' size and every later offset would change.
         ''' </summary>
         <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=32)> _
-        Public rgxTabs As IntPtr()
+        Public rgxTabs As Integer()
         ' PARAFORMAT2 from here onwards.
-        Public dySpaceBefore As IntPtr
-        Public dySpaceAfter As IntPtr
-        Public dyLineSpacing As IntPtr
+        Public dySpaceBefore As Integer
+        Public dySpaceAfter As Integer
+        Public dyLineSpacing As Integer
         Public sStyle As Short
         Public bLineSpacingRule As Byte
         Public bOutlineLevel As Byte
@@ -171,9 +171,9 @@ Public Class frmRTFLine_Numbers
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim i, Begin, LN, CharCount As Integer
         Dim SL, SL1 As String
-        ' Point (0, 0) is the control's top-left corner, so this is the first visible character,
-        ' not the start of the text.
-        Begin = rtb.GetCharIndexFromPosition(New Point(0, 0))
+        ' Point (0, 0) is the control's top-left corner, so this is the first visible character
+        ' (or the selection start if that is earlier), not the start of the text.
+        Begin = Math.Min(rtb.GetCharIndexFromPosition(New Point(0, 0)), rtb.SelectionStart)
         LN = rtb.GetLineFromCharIndex(Begin)
         CharCount = (rtb.SelectionStart + rtb.SelectionLength) - Begin
         SL = rtb.Text.Substring(Begin, CharCount)
@@ -200,7 +200,7 @@ Public Class frmRTFLine_Numbers
 
         para.dwMask = PFM_LINESPACING
         para.bLineSpacingRule = NumericUpDown1.Value
-        para.dyLineSpacing = IntPtr.Zero
+        para.dyLineSpacing = 0
         SendMessage(New System.Runtime.InteropServices.HandleRef(rtb, rtb.Handle), EM_SETPARAFORMAT, 0, para)
 
     End Sub
@@ -222,14 +222,14 @@ Public Class frmRTFLine_Numbers
         Public bPitchAndFamily As Byte
         <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=32)> _
         Public szFaceName() As Char
-        Public wPad1 As Integer
-        Public wPad2 As Integer
-        Public sSpacing As Integer
-        Public crBackColor As Long
-        Public lLCID As Long
-        Public dwReserved As Long
-        Public sStyle As Integer
-        Public wKerning As Integer
+        Public wPad1 As Byte
+        Public wPad2 As Byte
+        Public sSpacing As Short
+        Public crBackColor As Integer
+        Public lLCID As Integer
+        Public dwReserved As Integer
+        Public sStyle As Short
+        Public wKerning As Short
         Public bUnderlineType As Byte
         Public bAnimation As Byte
     End Structure
@@ -250,10 +250,11 @@ Public Class frmRTFLine_Numbers
         ' The block is sized from the marshalled size of STRUCT_CHARFORMAT, so the field list sets
         ' how many bytes the control sees.
         Dim wpf As IntPtr = AllocCoTaskMem(Marshal.SizeOf(format))
-        Marshal.StructureToPtr(format, wpf, False)
         format.cbSize = Marshal.SizeOf(format)
+        Marshal.StructureToPtr(format, wpf, False)
 
-        SendMessage(rtb.Handle, EM_GETPARAFORMAT, 0, wpf)
+        SendMessage(rtb.Handle, EM_GETCHARFORMAT, SCF_SELECTION, wpf)
+        format = CType(Marshal.PtrToStructure(wpf, GetType(STRUCT_CHARFORMAT)), STRUCT_CHARFORMAT)
 
         '' Set attributes for this format: underlined.
         format.dwMask = CFE_UNDERLINE
@@ -261,10 +262,12 @@ Public Class frmRTFLine_Numbers
 
         ' Set the underlining format.
         format.bUnderlineType = 4
+        Marshal.StructureToPtr(format, wpf, False)
 
 
         ' Apply the format to the selected range.
         Dim result As Integer = SendMessage(rtb.Handle, EM_SETCHARFORMAT, SCF_SELECTION, wpf)
+        FreeCoTaskMem(wpf)
         ' A zero return from EM_SETCHARFORMAT maps to True.
         If result = 0 Then
             Return True
