@@ -370,7 +370,7 @@ Partial Public Class MainScreen
     End Sub
 
     'Only image types may be read back from the stored school logo.
-    Private Class SchoolLogoBinder
+    Friend Class SchoolLogoBinder
         Inherits System.Runtime.Serialization.SerializationBinder
 
         ''' <summary>

@@ -90,6 +90,7 @@ Partial Public Class frmSetup
                 If (imageData.Length > 0) Then
                     Dim ms As New System.IO.MemoryStream(imageData, True)
                     Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter() 'create a binary formatter needed to unstream the image
+                    formatter.Binder = New MainScreen.SchoolLogoBinder()
                     Dim logoImage As Image
                     logoImage = (formatter.Deserialize(ms)) 'use the deserialize function of the formatter to create the image from memorystream
                     LogoPictureBox.Image = logoImage
