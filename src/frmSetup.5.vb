@@ -134,9 +134,8 @@ Partial Public Class frmSetup
 
     End Sub
     ''' <summary>
-    ''' Builds the sections table on its own. The group menus read and write its columns by
-    ''' position: 0 SectionName, 1 NoQ, 2 Choice, 3 MaxMarks, 4 SelQ, 5 MainSection, 6 Q_Order, 7
-    ''' SubHeading, 8 SecMarks. Reordering these Adds changes what those indexes mean.
+    ''' Builds the sections table on its own. The group menus read and write the table the grid
+    ''' shows by column name, so this table and the one Sections_Subjects loads both serve.
     ''' </summary>
     Private Sub Fill_DataGrid()
 
@@ -217,6 +216,13 @@ Partial Public Class frmSetup
     End Function
 
     ''' <summary>
+    ''' Returns Value as text for use inside an XML element.
+    ''' </summary>
+    Private Function XmlText(ByVal Value As Object) As String
+        Return System.Security.SecurityElement.Escape(Convert.ToString(Value))
+    End Function
+
+    ''' <summary>
     ''' Splits the current section into the groups entered in the dialog. With parent "SECTION - II"
     ''' and groups A and B, it adds "SECTION - II | A" and "SECTION - II | B", both with MainSection
     ''' "SECTION - II".
@@ -224,7 +230,7 @@ Partial Public Class frmSetup
     Private Sub mnuAddGroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAddGroup.Click
 
         With SectionsDataGridView
-            If IsDBNull(.Item(0, .CurrentRow.Index)) Then Return
+            If IsDBNull(.Item(0, .CurrentRow.Index).Value) Then Return
 
             Dim frmQSG As New frmQSelGroups
             ' The dialog fills this list. SortedList hands the entries back in key order, which
@@ -233,6 +239,8 @@ Partial Public Class frmSetup
             Dim MyEntry As DictionaryEntry
             Dim DRow As DataRow
             Dim myEnum As IDictionaryEnumerator
+            Dim srcTable As DataTable = CType(.DataSource, DataTable)
+            Dim ParentRow As DataRow = CType(.CurrentRow.DataBoundItem, DataRowView).Row
 
             frmQSG.txtSectionName.Text = .Item(0, .CurrentRow.Index).Value
             frmQSG.myGroups = myList
@@ -244,23 +252,22 @@ Partial Public Class frmSetup
             While myEnum.MoveNext
                 MyEntry = myEnum.Current
                 flag = True
-                DRow = myDataTable.NewRow()
-                DRow.Item(0) = .Item(0, .CurrentRow.Index).Value & " | " & MyEntry.Value
-                DRow.Item(1) = 0
-                DRow.Item(2) = 0
-                DRow.Item(3) = 0
-                DRow.Item(4) = 0
-                DRow.Item(5) = .Item(0, .CurrentRow.Index).Value
+                DRow = srcTable.NewRow()
+                DRow.Item("SectionName") = .Item(0, .CurrentRow.Index).Value & " | " & MyEntry.Value
+                DRow.Item("NoQ") = 0
+                DRow.Item("Choice") = 0
+                DRow.Item("MaxMarks") = 0
+                DRow.Item("SelQ") = 0
+                DRow.Item("MainSection") = .Item(0, .CurrentRow.Index).Value
                 ' The groups copy the parent's Q_Order so they sort into its place.
-                DRow.Item(6) = .Item(6, .CurrentRow.Index).Value
-                myDataTable.Rows.Add(DRow)
+                DRow.Item("Q_Order") = .Item(6, .CurrentRow.Index).Value
+                srcTable.Rows.Add(DRow)
             End While
             ' The parent row is removed only when at least one group was added. If the dialog is
             ' closed with no groups, the section is left as it was.
             If flag Then
-                ' The new rows were appended at the end, so CurrentRow.Index still points at the
-                ' parent. The grid's row index is used as the table's row index here.
-                myDataTable.Rows.RemoveAt(.CurrentRow.Index)
+                ' The parent row taken before the dialog is deleted from the table the grid shows.
+                ParentRow.Delete()
             End If
         End With
 
@@ -275,31 +282,32 @@ Partial Public Class frmSetup
 
         ' Collects the current row together with any rows sharing its MainSection, meaning the
         ' main section or its groups.
-        Dim all() As DataRow = myDataTable.Select("MainSection='" & SectionsDataGridView.Item(5, SectionsDataGridView.CurrentRow.Index).Value & "'")
+        Dim srcTable As DataTable = CType(SectionsDataGridView.DataSource, DataTable)
+        Dim all() As DataRow = srcTable.Select("MainSection='" & Convert.ToString(SectionsDataGridView.Item(5, SectionsDataGridView.CurrentRow.Index).Value).Replace("'", "''") & "'")
 
         ' A lone row is either an unsplit section, which is deleted, or the last group left. In
         ' that case the parent row is rebuilt from MainSection and Q_Order before the group goes.
         ' With several rows, only the selected group is removed.
         If all.Length = 1 Then
-            If all(0).Item(0) = all(0).Item(5) Then
+            If all(0).Item("SectionName") = all(0).Item("MainSection") Then
                 all(0).Delete()
             Else
                 Dim DRow As DataRow
 
-                DRow = myDataTable.NewRow()
-                DRow.Item(0) = all(0).Item(5)
-                DRow.Item(1) = 0
-                DRow.Item(2) = 0
-                DRow.Item(3) = 0
-                DRow.Item(4) = 0
-                DRow.Item(5) = all(0).Item(5)
-                DRow.Item(6) = all(0).Item(6)
+                DRow = srcTable.NewRow()
+                DRow.Item("SectionName") = all(0).Item("MainSection")
+                DRow.Item("NoQ") = 0
+                DRow.Item("Choice") = 0
+                DRow.Item("MaxMarks") = 0
+                DRow.Item("SelQ") = 0
+                DRow.Item("MainSection") = all(0).Item("MainSection")
+                DRow.Item("Q_Order") = all(0).Item("Q_Order")
 
-                myDataTable.Rows.Add(DRow)
+                srcTable.Rows.Add(DRow)
                 all(0).Delete()
             End If
         Else
-            myDataTable.Rows.RemoveAt(SectionsDataGridView.CurrentRow.Index)
+            CType(SectionsDataGridView.CurrentRow.DataBoundItem, DataRowView).Row.Delete()
         End If
 
     End Sub
@@ -345,14 +353,14 @@ Partial Public Class frmSetup
                     Subject = StandardNode.Text
                     Standard = SubjectNode.Text
 
-                    For Each SubNode In xmlDoc.SelectNodes("Section_Configure/SectionData[Exam='" & ExamNameComboBox.Text & "'][Board='" & MediumSecComboBox.Text & "'][Standard='" & Subject & "'][Subject='" & Standard & "'][Part='" & strPart & "']")
+                    For Each SubNode In xmlDoc.SelectNodes("Section_Configure/SectionData[Exam=" & XPathLiteral(ExamNameComboBox.Text) & "][Board=" & XPathLiteral(MediumSecComboBox.Text) & "][Standard=" & XPathLiteral(Subject) & "][Subject=" & XPathLiteral(Standard) & "][Part=" & XPathLiteral(strPart) & "]")
                         flgNodeExists = True
                     Next
                     If Not flgNodeExists Then
 
 
                         sectionElement = xmlDoc.CreateElement("SectionData")
-                        strNote = "<Exam>" & ExamNameComboBox.Text & "</Exam><Board>" & MediumSecComboBox.Text & "</Board><Standard>" & Subject & "</Standard><Subject>" & Standard & "</Subject><Part>" & strPart & "</Part>"
+                        strNote = "<Exam>" & XmlText(ExamNameComboBox.Text) & "</Exam><Board>" & XmlText(MediumSecComboBox.Text) & "</Board><Standard>" & XmlText(Subject) & "</Standard><Subject>" & XmlText(Standard) & "</Subject><Part>" & XmlText(strPart) & "</Part>"
 
                         Dim intCnt As Integer
                         Dim dr As DataRow
@@ -364,7 +372,7 @@ Partial Public Class frmSetup
 
                             dr = drArr(intCnt)
 
-                            strNote = strNote & "<Sections><SectionName>" & dr(0) & "</SectionName>"
+                            strNote = strNote & "<Sections><SectionName>" & XmlText(dr(0)) & "</SectionName>"
 
                             strNote = strNote & "<NoofQuestions>" & dr(1) & "</NoofQuestions>"
 
@@ -372,11 +380,11 @@ Partial Public Class frmSetup
 
                             strNote = strNote & "<MaxMarks>" & dr(3) & "</MaxMarks>"
 
-                            strNote = strNote & "<MainSectionName>" & dr(5) & "</MainSectionName>"
+                            strNote = strNote & "<MainSectionName>" & XmlText(dr(5)) & "</MainSectionName>"
 
-                            strNote = strNote & "<SubHeading>" & dr(7) & "</SubHeading>"
+                            strNote = strNote & "<SubHeading>" & XmlText(dr(7)) & "</SubHeading>"
 
-                            strNote = strNote & "<SecMarks>" & dr(8) & "</SecMarks></Sections>"
+                            strNote = strNote & "<SecMarks>" & XmlText(dr(8)) & "</SecMarks></Sections>"
                             ' The file is saved only if at least one section was written. When no
                             ' subject is checked or every checked subject already has an entry,
                             ' the result is "Invalid Data" and the file is left unchanged.
@@ -418,7 +426,7 @@ Partial Public Class frmSetup
         flgNodeExists = False
 
         Dim SubNode As XmlNode
-        For Each SubNode In xmlDoc.SelectNodes("Section_Configure/SectionData[Exam='" & ExamNameComboBox.Text & "'][Board='" & MediumSecComboBox.Text & "'][Standard='" & Standard & "'][Subject='" & Subject & "'][Part='" & strPart & "']")
+        For Each SubNode In xmlDoc.SelectNodes("Section_Configure/SectionData[Exam=" & XPathLiteral(ExamNameComboBox.Text) & "][Board=" & XPathLiteral(MediumSecComboBox.Text) & "][Standard=" & XPathLiteral(Standard) & "][Subject=" & XPathLiteral(Subject) & "][Part=" & XPathLiteral(strPart) & "]")
             ' RemoveAll empties the matching elements but leaves them in place. The rebuild below
             ' drops them.
             SubNode.RemoveAll()
