@@ -59,6 +59,9 @@ Partial Public Class frmSetup
         Try
             ' Stored values go through Enc_Dec_String without the flag here, and with True when
             ' the new values are written below.
+            ' The lines written below carry UID: and PWD: in front.
+            If UN.StartsWith("UID:") Then UN = UN.Substring(4)
+            If Pass.StartsWith("PWD:") Then Pass = Pass.Substring(4)
             UN = Mod_Encrypt.Enc_Dec_String(UN)
             Pass = Mod_Encrypt.Enc_Dec_String(Pass)
             If txtOldUserName.Text <> UN Then
@@ -401,7 +404,11 @@ Partial Public Class frmSetup
             LogoTextBox.Text = OpenFileDialog1.FileName
             ' A Bitmap built from a file path keeps that file locked for as long as the bitmap
             ' exists.
+            Dim oldImage As Image = LogoPictureBox.Image
             LogoPictureBox.Image = New Bitmap(OpenFileDialog1.FileName)
+            If Not oldImage Is Nothing Then
+                oldImage.Dispose()
+            End If
         End If
     End Sub
     Private Sub DeleteLinkLabel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles DeleteLinkLabel.LinkClicked
