@@ -17,6 +17,10 @@ Public Class frmSize
         Me.Close()
     End Sub
 
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Close()
+    End Sub
+
     Private Sub frmSize_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtWidth.Text = m_Width
         txtHeight.Text = m_Height
