@@ -58,7 +58,12 @@ Public Class frmSymbol
     ''' </summary>
     Private Sub Panel1_LetterSelect(ByVal Letter As String) Handles Panel1.LetterSelect
         Dim oldFont As Font = myEditor.richTextBoxEx1.Font
-        myEditor.richTextBoxEx1.SelectionFont = New System.Drawing.Font(cmbFont.Text, oldFont.Size, oldFont.Style, System.Drawing.GraphicsUnit.Point, Byte.MinValue)
+        Try
+            myEditor.richTextBoxEx1.SelectionFont = New System.Drawing.Font(cmbFont.Text, oldFont.Size, oldFont.Style, System.Drawing.GraphicsUnit.Point, Byte.MinValue)
+        Catch ex As System.ArgumentException
+            MessageBox.Show("Invalid Font", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End Try
         myEditor.richTextBoxEx1.SelectedText = Letter
         myEditor.richTextBoxEx1.Font = oldFont
         Me.Focus()
@@ -73,7 +78,12 @@ Public Class frmSymbol
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim oldFont As Font = myEditor.richTextBoxEx1.Font
-        myEditor.richTextBoxEx1.SelectionFont = New System.Drawing.Font(cmbFont.Text, oldFont.Size, oldFont.Style, System.Drawing.GraphicsUnit.Point, Byte.MinValue)
+        Try
+            myEditor.richTextBoxEx1.SelectionFont = New System.Drawing.Font(cmbFont.Text, oldFont.Size, oldFont.Style, System.Drawing.GraphicsUnit.Point, Byte.MinValue)
+        Catch ex As System.ArgumentException
+            MessageBox.Show("Invalid Font", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End Try
         myEditor.richTextBoxEx1.SelectedText = myLetter
         myEditor.richTextBoxEx1.Font = oldFont
         Me.Focus()
