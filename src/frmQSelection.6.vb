@@ -8,7 +8,7 @@ Imports System.IO
 Partial Public Class frmQSelection
     Inherits System.Windows.Forms.Form
 
-    Private mPaperExported As Boolean = False
+    Private m_PaperExported As Boolean = False
 
 
     Private Sub lblSecondNext_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblSecondNext.LinkClicked
@@ -70,7 +70,7 @@ Partial Public Class frmQSelection
     End Sub
 
     Private Sub ExportToWord(ByVal Export As Boolean)
-        mPaperExported = False
+        m_PaperExported = False
         If Check_Questions() = True Then
             Exit Sub
         End If
@@ -123,7 +123,7 @@ Partial Public Class frmQSelection
             .FileName = FileName
         End With
         Previous_PapersClass.Insert_QuestionPaper(Values)
-        mPaperExported = True
+        m_PaperExported = True
     End Sub
 
     ''' <summary>
@@ -202,7 +202,7 @@ Partial Public Class frmQSelection
             Me.Cursor = Cursors.WaitCursor
             ' The previous-paper copy is made only after ExportToWord has returned.
             ExportToWord(True)
-            If mPaperExported Then SelectedPaperSave()
+            If m_PaperExported Then SelectedPaperSave()
         Finally
             Me.Enabled = True
             Me.Cursor = Cursors.Default
