@@ -164,12 +164,11 @@ ANo:
 
         '*************Get No of Pages**********************
         Dim Pages As Double = myQuestions.Rows.Count() / QNosPerPage
-        ' This rounds the page count up by checking the formatted quotient for a decimal point.
-        ' For example, 25 questions at 10 per page gives "2.5", which becomes 3 pages, while 20
-        ' gives "2", which stays 2.
+        ' This rounds the page count up. For example, 25 questions at 10 per page gives 2.5,
+        ' which becomes 3 pages, while 20 gives 2, which stays 2.
         Dim MyPages As Integer = 0
-        If Pages.ToString(System.Globalization.CultureInfo.InvariantCulture).Contains(".") = True Then
-            MyPages = Convert.ToInt32(Pages.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(0, Pages.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf(".")))
+        If Pages <> Math.Floor(Pages) Then
+            MyPages = Convert.ToInt32(Math.Floor(Pages))
             MyPages = MyPages + 1
         Else
             MyPages = Convert.ToInt32(Pages)

@@ -85,10 +85,9 @@ Partial Public Class frmQSelection
             NoofQuestionsLabel.Text = "No of Questions: " & CStr(selectedQuestions.Length)
             noPages = 0
             ' Rounds the division up. With 23 questions and 5 per page, 4.6 becomes 4 and then 5
-            ' pages. An exact 20 / 5 stays 4. The invariant culture is used so the fractional part
-            ' always follows a ".".
-            If pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).Contains(".") Then
-                noPages = Convert.ToInt32(pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(0, pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf(".")))
+            ' pages. An exact 20 / 5 stays 4.
+            If pagesNo <> Math.Floor(pagesNo) Then
+                noPages = Convert.ToInt32(Math.Floor(pagesNo))
                 noPages += 1
             Else : noPages = Convert.ToInt32(pagesNo)
             End If
@@ -207,9 +206,9 @@ Partial Public Class frmQSelection
             End If
             NoofQuestionsLabel.Text = "No of Questions: " & CStr(selectedQuestions.Length)
             noPages = 0
-            ' Ceiling by string. For example, 7 / 3 gives "2.33…", so the result is 3 pages.
-            If pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).Contains(".") Then
-                noPages = Convert.ToInt32(pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).Substring(0, pagesNo.ToString(System.Globalization.CultureInfo.InvariantCulture).IndexOf(".")))
+            ' Ceiling: for example, 7 / 3 gives 2.33…, so the result is 3 pages.
+            If pagesNo <> Math.Floor(pagesNo) Then
+                noPages = Convert.ToInt32(Math.Floor(pagesNo))
                 noPages += 1
             Else : noPages = Convert.ToInt32(pagesNo)
             End If
