@@ -72,6 +72,8 @@ Public Class Multi_ChaptersForm
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
         Dim ID As Integer
+        ' The grid's new-row placeholder cannot be removed.
+        If ChaptersDataGridView.CurrentRow Is Nothing OrElse ChaptersDataGridView.CurrentRow.IsNewRow Then Exit Sub
         If (Not IsDBNull(ChaptersDataGridView.CurrentRow.Cells(0).Value)) Then
             If Not IsDBNull(ChaptersDataGridView.CurrentRow.Cells(1).Value) Then ID = ChaptersDataGridView.CurrentRow.Cells(1).Value
             ' An Id of zero or less means the row was never saved, so it is only removed from the

@@ -114,12 +114,15 @@ Public Class Multi_SubjectsForm
 
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
         Dim Id As Integer
+        ' The grid's new-row placeholder cannot be removed.
+        If SubjectsDataGridView.CurrentRow Is Nothing OrElse SubjectsDataGridView.CurrentRow.IsNewRow Then Exit Sub
         If Not IsDBNull(SubjectsDataGridView.CurrentRow.Cells(0).Value) Then
-            If Not IsDBNull(SubjectsDataGridView.CurrentRow.Cells(1).Value) Then
+            If Not IsDBNull(SubjectsDataGridView.CurrentRow.Cells(1).Value) AndAlso CType(SubjectsDataGridView.CurrentRow.DataBoundItem, DataRowView)("RecordType").ToString = "Modify" Then
                 Id = SubjectsDataGridView.CurrentRow.Cells(1).Value
             End If
-            ' Id stays 0 when the id cell is null, as for a row typed into the grid, so such a row
-            ' is only dropped from the grid.
+            ' Id stays 0 when the id cell is null, as for a row typed into the grid, or holds the
+            ' master id of a row moved from the list and not yet saved, so such a row is only
+            ' dropped from the grid.
             If Id > 0 Then
                 If MessageBox.Show("Are you sure you want to delete", "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
 
@@ -146,7 +149,7 @@ Public Class Multi_SubjectsForm
                     myListItem = SubjectsListView.Items.Add(FoundRow(0).Item("subject").ToString)
                     myListItem.SubItems.Add(FoundRow(0).Item("id").ToString)
                 End If
-                SubjectsDataGridView.Rows.RemoveAt(SubjectsDataGridView.CurrentRow.Index)
+                CType(SubjectsDataGridView.CurrentRow.DataBoundItem, DataRowView).Delete()
 
             End If
 

@@ -541,6 +541,13 @@ Partial Public Class frmSetup
             ' subject under it.
             Dim strHierarchy() As String = Split(tvw_GivenSections.SelectedNode.FullPath, "\")
 
+            ' The given tree is built from the loaded sections' subject rows, so the class's or
+            ' subject's rows are deleted there too and saved.
+            For Each SubjectRow As DataRow In mySections.Tables("Subjects").Select(If(strHierarchy.Length = 1, "StandardId=" & tvw_GivenSections.SelectedNode.Tag, "StandardId=" & tvw_GivenSections.SelectedNode.Parent.Tag & " and SubjectId=" & tvw_GivenSections.SelectedNode.Tag))
+                SubjectRow.Delete()
+            Next
+            SectionsClass.SaveSections(mySections)
+
             ' Deleting a class deletes the saved entry of every subject listed under it.
             If strHierarchy.Length = 1 Then
                 Dim Subnode As TreeNode

@@ -115,6 +115,15 @@ Public Class SetupTests
         subjects.Show()
         CType(Member(subjects, "SubjectsListView"), ListView).Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Botany S7").Checked = True
         subjects.MoveNextButton.PerformClick()
+        ' Delete on the moved, unsaved row asks nothing and puts it back in the list (it deleted
+        ' the class subject whose id was the master id); with no current row it does nothing.
+        Dim subjectGrid As DataGridView = Member(subjects, "SubjectsDataGridView")
+        subjectGrid.CurrentCell = subjectGrid.Rows(0).Cells(0)
+        Assert.Empty(Answering(AddressOf subjects.DeleteToolStripMenuItem.PerformClick))
+        subjectGrid.CurrentCell = Nothing
+        subjects.DeleteToolStripMenuItem.PerformClick()
+        CType(Member(subjects, "SubjectsListView"), ListView).Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Botany S7").Checked = True
+        subjects.MoveNextButton.PerformClick()
         subjects.SaveButton.PerformClick()
         Dim s As Integer = Subject_MastClass.GetSubjects(m, c).Rows(0)("id")
         SaveTyped(New Multi_ChaptersForm With {.MediumId = m, .ClassId = c, .SubjId = s}, "ChaptersDataGridView", "Cells S7")
@@ -137,6 +146,22 @@ Public Class SetupTests
         f.TreeView1.SelectedNode = Node(f.TreeView1, "Board S7\Std B7\Botany S7\Cells S7\Mitosis S7")
         Assert.Equal({"Topic information modified"}, Answering(AddressOf f.mnuTopicEdit.PerformClick, "Meiosis S7"))
         Assert.Equal("Meiosis S7", Lesson_MastClass.GetLessons(m, c, s, ch).Rows(0)("lessonName"))
+        ' Sections: a subject given to an exam's sections and deleted from the given tree stays
+        ' out of it when the sections are loaded again (only Sections.xml was edited).
+        ExamTypes_MastClass.Insert(New ExamTypes_MastClass_Properties With {.ExamName = "Term S7"})
+        f.TP_Sections.BindingContext = f.BindingContext ' the page is never added to the tab control
+        Member(f, "TP_Sections_ActivatedTab")
+        f.MediumSecComboBox.SelectedValue = m
+        f.PartsComboBox.SelectedIndex = 0
+        f.NoSectionTextBox.Text = "1"
+        f.ExamNameComboBox.SelectedIndex = f.ExamNameComboBox.FindStringExact("Term S7")
+        Node(f.SectionsStandardsTreeView, "Std B7\Botany S7").Checked = True
+        Assert.Equal({"Data Saved"}, Answering(AddressOf f.btnSave.PerformClick))
+        f.tvw_GivenSections.SelectedNode = Node(f.tvw_GivenSections, "Std B7\Botany S7")
+        Answering(AddressOf f.MenuItem1.PerformClick)
+        f.btnStart.PerformClick()
+        Assert.Empty(Node(f.tvw_GivenSections, "Std B7").Nodes)
+        ExamTypes_MastClass.Delete(ExamTypes_MastClass.GetExamTypes().Select("examName='Term S7'")(0)("id"))
         f.TreeView1.SelectedNode = Node(f.TreeView1, "Board S7\Std B7")
         Assert.Equal({"Are you sure you want to delete?", "First remove subjects"}, Answering(AddressOf f.mnuStandardDel.PerformClick))
         Dim steps = {("Board S7\Std B7\Botany S7\Cells S7\Meiosis S7", f.mnuTopicDel, "Topic"), ("Board S7\Std B7\Botany S7\Cells S7", f.mnuChapterDel, "Chapter"),
