@@ -75,7 +75,8 @@ Public Class RichTextBoxEx
         Dim run As TextRun = Nothing
         m_Scanning = True
         Try
-            For i As Integer = charFrom To charTo - 1
+            ' Mono counts a keyboard selection that reaches the end one character past it.
+            For i As Integer = charFrom To Math.Min(charTo, TextLength) - 1
                 [Select](i, 1)
                 Dim f As Font = If(SelectionFont, Font)
                 Dim c As Color = If(SelectionColor.IsEmpty, ForeColor, SelectionColor)

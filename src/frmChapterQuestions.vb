@@ -14,9 +14,10 @@ Public Class frmChapterQuestions
 
     Private Sub Control_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyValue = Keys.F4 Then
-            ' F4 on a question-number box picks that question: its number goes to m_Q_SelNo, and
-            ' the form closes.
+            ' F4 on a question-number box picks that question: its number goes to m_Q_SelNo, its
+            ' QId (in the Tag) to QId, which the editor loads, and the form closes.
             m_Q_SelNo = sender.text
+            QId = sender.Tag
             For Each ctl As Control In pnlControls.Controls
                 If ctl.Name = (sender.text & "A") Then
                     ' The path is the board, class and subject display texts plus the text of the

@@ -15,6 +15,7 @@ Public Class frmQSearch
 Private Sub Control_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyValue = Keys.F4 Then
             m_Q_SelNo = sender.text
+            QId = sender.Tag
             Dim TextBox As System.Windows.Forms.Control
             For Each TextBox In pnlControls.Controls
                 If TextBox.Name = sender.text & "A" Then

@@ -86,13 +86,13 @@ Partial Public Class frmQuestionEditor
 
             ' The change is applied only while the size is above 1, so a size of 1 or less is left
             ' as it is.
-            If richTextBoxEx1.SelectionFont.Size > 1 Then
-                richTextBoxEx1.SetSelectionSize(richTextBoxEx1.SelectionFont.Size - 1)
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Size > 1 Then
+                richTextBoxEx1.SetSelectionSize(If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Size - 1)
             End If
 
         ElseIf e.Control And e.KeyCode = Keys.OemCloseBrackets Then
-            If richTextBoxEx1.SelectionFont.Size > 1 Then
-                richTextBoxEx1.SetSelectionSize(richTextBoxEx1.SelectionFont.Size + 1)
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Size > 1 Then
+                richTextBoxEx1.SetSelectionSize(If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Size + 1)
             End If
 
         ElseIf e.Control And e.KeyCode = Asc("F") Then
@@ -117,13 +117,13 @@ Partial Public Class frmQuestionEditor
 
         ElseIf e.Control And e.Shift And e.KeyCode = Keys.Oemcomma Then
             ' Ctrl+Shift+comma and Ctrl+period step the size by 2. The bracket keys step it by 1.
-            If richTextBoxEx1.SelectionFont.Size > 1 Then
-                richTextBoxEx1.SetSelectionSize(richTextBoxEx1.SelectionFont.Size - 2)
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Size > 1 Then
+                richTextBoxEx1.SetSelectionSize(If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Size - 2)
             End If
 
         ElseIf e.Control And e.KeyCode = Keys.OemPeriod Then
-            If richTextBoxEx1.SelectionFont.Size > 1 Then
-                richTextBoxEx1.SetSelectionSize(richTextBoxEx1.SelectionFont.Size + 2)
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Size > 1 Then
+                richTextBoxEx1.SetSelectionSize(If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Size + 2)
             End If
 
         ElseIf e.Control And e.KeyCode = Asc("Q") Then
@@ -137,21 +137,21 @@ Partial Public Class frmQuestionEditor
             RTB_31_Click(sender, e)
 
         ElseIf e.Control And e.KeyCode = Asc("B") Then
-            If richTextBoxEx1.SelectionFont.Bold Then
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Bold Then
                 richTextBoxEx1.SetSelectionBold(False)
             Else
                 richTextBoxEx1.SetSelectionBold(True)
             End If
 
         ElseIf e.Control And e.KeyCode = Asc("I") Then
-            If richTextBoxEx1.SelectionFont.Italic Then
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Italic Then
                 richTextBoxEx1.SetSelectionItalic(False)
             Else
                 richTextBoxEx1.SetSelectionItalic(True)
             End If
 
         ElseIf e.Control And e.KeyCode = Asc("U") Then
-            If richTextBoxEx1.SelectionFont.Underline Then
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Underline Then
                 richTextBoxEx1.SetSelectionUnderlined(False)
             Else
                 richTextBoxEx1.SetSelectionUnderlined(True)

@@ -170,9 +170,9 @@ Partial Public Class frmQuestionEditor
             ' shows that type's panel and loads its numbers (an empty choice would ask for a new type).
             cmbTopic_SelectedIndexChanged(Nothing, Nothing)
             QuestionPriorityComboBox.SelectedValue = myQuestion.QPriorityId
-            ' Here the box receives the stored question number, while Find_Question and
-            ' txtQNo_Leave read the box as a row position.
-            QNoTextBox.Text = myQuestion.QNo
+            ' The box receives the question's row position among the loaded numbers, as
+            ' Find_Question and txtQNo_Leave read it.
+            QNoTextBox.Text = myQuestionNosData.Rows.IndexOf(myQuestionNosData.Select("QId=" & myQuestion.QId)(0)) + 1
             richTextBoxEx1.Rtf = myQuestion.Question
             ARichTextBoxEx.Text = ""
             BRichTextBoxEx.Text = ""
@@ -300,8 +300,9 @@ Partial Public Class frmQuestionEditor
     End Sub
 
     Private Sub txtQNo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles QNoTextBox.Leave
-        ' The text must be a row position from 1 to the number of loaded rows.
-        FillQuestion(CInt(QNoTextBox.Text))
+        ' The text must be a row position from 1 to the number of loaded rows; other text loads
+        ' nothing.
+        If Val(QNoTextBox.Text) >= 1 AndAlso Val(QNoTextBox.Text) < MaxQuestionNo Then FillQuestion(Int(Val(QNoTextBox.Text)))
         QNoTextBox.Enabled = False
     End Sub
 
@@ -587,15 +588,15 @@ Partial Public Class frmQuestionEditor
 
     Private Sub RTB_25_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB_25.Click
         If myMainEditor Then
-            ' The new state is the opposite of the selection's current underline; italic below
-            ' works the same way.
-            If richTextBoxEx1.SelectionFont.Underline Then
+            ' The new state is the opposite of the selection's current underline (the box's font's
+            ' when the selection mixes fonts); italic below works the same way.
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Underline Then
                 richTextBoxEx1.SetSelectionUnderlined(False)
             Else
                 richTextBoxEx1.SetSelectionUnderlined(True)
             End If
         Else
-            If txtRichAnswer.SelectionFont.Underline Then
+            If If(txtRichAnswer.SelectionFont, txtRichAnswer.Font).Underline Then
                 txtRichAnswer.SetSelectionUnderlined(False)
             Else
                 txtRichAnswer.SetSelectionUnderlined(True)
@@ -605,13 +606,13 @@ Partial Public Class frmQuestionEditor
 
     Private Sub RTB_24_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB_24.Click
         If myMainEditor Then
-            If richTextBoxEx1.SelectionFont.Italic Then
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Italic Then
                 richTextBoxEx1.SetSelectionItalic(False)
             Else
                 richTextBoxEx1.SetSelectionItalic(True)
             End If
         Else
-            If txtRichAnswer.SelectionFont.Italic Then
+            If If(txtRichAnswer.SelectionFont, txtRichAnswer.Font).Italic Then
                 txtRichAnswer.SetSelectionItalic(False)
             Else
                 txtRichAnswer.SetSelectionItalic(True)

@@ -48,7 +48,7 @@ Partial Public Class frmQuestionEditor
 
         If myMainEditor = True Then
             ' Bold is toggled from the current bold state of the selection font.
-            If richTextBoxEx1.SelectionFont.Bold = True Then
+            If If(richTextBoxEx1.SelectionFont, richTextBoxEx1.Font).Bold = True Then
 
                 richTextBoxEx1.SetSelectionBold(False)
 
@@ -56,7 +56,7 @@ Partial Public Class frmQuestionEditor
                 richTextBoxEx1.SetSelectionBold(True)
             End If
         Else
-            If txtRichAnswer.SelectionFont.Bold = True Then
+            If If(txtRichAnswer.SelectionFont, txtRichAnswer.Font).Bold = True Then
 
                 txtRichAnswer.SetSelectionBold(False)
 

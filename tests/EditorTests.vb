@@ -136,6 +136,13 @@ Public Class EditorTests
         e.QNoTextBox.Text = "1"
         Raise(e.QNoTextBox, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
         Assert.Equal("What does a plane mirror form?", e.richTextBoxEx1.Text.TrimEnd())
+        ' An empty box or a number past the last loads nothing (they threw).
+        For Each text As String In {"", "9"}
+            e.FindButton.PerformClick()
+            e.QNoTextBox.Text = text
+            Raise(e.QNoTextBox, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+            Assert.Equal("What does a plane mirror form?", e.richTextBoxEx1.Text.TrimEnd())
+        Next
         e.Dispose()
     End Sub
 
@@ -152,6 +159,23 @@ Public Class EditorTests
         Assert.Equal("Q.Nos: 1 1", found)
         Assert.Equal({"Which mirror is used in a torch?", "2", "Objective Type Questions"}, {e.richTextBoxEx1.Text.TrimEnd(), e.QNoTextBox.Text, e.QuestionTypeComboBox.Text})
         e.Dispose()
+        ' After a deleted question the numbers have a gap: a found question numbered 3 sits at
+        ' position 2, and Next goes on to the one numbered 4.
+        Dim short1 As Integer = QuestionTypesClass.GetQuestionTypes(Ids("M"), "PHYSICS").Select("QuestionType='Short Answer Questions'")(0)("id")
+        If QuestionsClass.GetQuestionNos(Ids("M"), Ids("C"), Ids("S"), Ids("Ch"), Ids("Mirrors"), short1).Rows.Count = 0 Then
+            For Each text As String In {"Prism one", "Prism two", "Prism three"}
+                QuestionsClass.Insert(New QuestionsClass_Properties With {.Question = "{\rtf1\ansi " & text & "\par}", .A = "", .B = "", .C = "", .D = "", .Answer = "",
+                    .QTypeId = short1, .MediumId = Ids("M"), .ClassId = Ids("C"), .SubjectId = Ids("S"), .ChapterId = Ids("Ch"), .TopicId = Ids("Mirrors"), .QPriorityId = 1, .QNo = 0})
+            Next
+            QuestionsClass.Delete(QuestionsClass.GetQuestionNos(Ids("M"), Ids("C"), Ids("S"), Ids("Ch"), Ids("Mirrors"), short1).Rows(0)("QId"))
+        End If
+        e = Editor("Short Answer Questions")
+        e.richTextBoxEx1.Text = "PRISM TWO"
+        Answering(AddressOf e.btnSearch.PerformClick, answer:=Sub(f) Edit(CType(f, frmQSearch).pnlControls, CType(f, frmQSearch).lblQuestions, CType(f, frmQSearch).ContextMenuStrip1, 0))
+        Assert.Equal({"Prism two", "1"}, {e.richTextBoxEx1.Text.TrimEnd(), e.QNoTextBox.Text})
+        e.NextButton.PerformClick()
+        Assert.Equal("Prism three", e.richTextBoxEx1.Text.TrimEnd())
+        e.Dispose()
     End Sub
 
     <Fact>
@@ -167,6 +191,12 @@ Public Class EditorTests
                                                                                   End Sub))
         Assert.Equal({"Q.Nos: 3 3", "1"}, {found, CStr(licence)})
         Assert.Equal("What is the focal length of a plane mirror?", e.richTextBoxEx1.Text.TrimEnd())
+        ' F4 on a number box picks that question too.
+        Answering(AddressOf e.btnChapterQuestions.PerformClick, answer:=Sub(f)
+                                                                         Dim number As TextBox = CType(f, frmChapterQuestions).pnlControls.Controls.OfType(Of TextBox).First()
+                                                                         Raise(number, "OnKeyDown", New KeyEventArgs(Keys.F4))
+                                                                     End Sub)
+        Assert.Equal("What does a plane mirror form?", e.richTextBoxEx1.Text.TrimEnd())
         e.Dispose()
     End Sub
 
@@ -210,6 +240,19 @@ Public Class EditorTests
         e.richTextBoxEx1.Text = "question"
         Raise(e.richTextBoxEx1, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.R))
         Assert.Equal(HorizontalAlignment.Right, e.richTextBoxEx1.SelectionAlignment)
+        ' A selection of two fonts has no one SelectionFont: Ctrl+B, Italic and Underline set the
+        ' style on both (they threw).
+        e.richTextBoxEx1.Select(0, 4)
+        e.richTextBoxEx1.SetSelectionItalic(True)
+        e.richTextBoxEx1.Select(0, 8)
+        Raise(e.richTextBoxEx1, "OnEnter", EventArgs.Empty)
+        Raise(e.richTextBoxEx1, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.B))
+        Raise(e.RTB_24, "OnClick", EventArgs.Empty)
+        Raise(e.RTB_25, "OnClick", EventArgs.Empty)
+        For Each i As Integer In {0, 7}
+            e.richTextBoxEx1.Select(i, 1)
+            Assert.Equal(FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline, e.richTextBoxEx1.SelectionFont.Style)
+        Next
         e.Dispose()
     End Sub
 
