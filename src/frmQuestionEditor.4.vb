@@ -423,9 +423,10 @@ Partial Public Class frmQuestionEditor
         max = QuestionsClass.MaxQNo(MediumComboBox.SelectedValue, StandardComboBox.SelectedValue, _
                                    SubjectComboBox.SelectedValue, ChapterComboBox.SelectedValue, _
                                    TopicComboBox.SelectedValue, QuestionTypeComboBox.SelectedValue)
-        QNoTextBox.Text = max
-        ' MaxQuestionNo counts existing rows plus one, for example 7 stored numbers give 8, while
-        ' the text box shows what MaxQNo returned.
+        ' MaxQuestionNo counts existing rows plus one, for example 7 stored numbers give 8, and the
+        ' text box shows that row position, as Find_Question reads it (MaxQNo's next number is
+        ' larger after a deletion).
+        QNoTextBox.Text = myQuestionNosData.Rows.Count + 1
         MaxQuestionNo = myQuestionNosData.Rows.Count + 1
         ' The find panel is usable only when MaxQNo reports more than one; the delete button is
         ' shown in both branches.

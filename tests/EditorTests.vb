@@ -159,8 +159,8 @@ Public Class EditorTests
         Assert.Equal("Q.Nos: 1 1", found)
         Assert.Equal({"Which mirror is used in a torch?", "2", "Objective Type Questions"}, {e.richTextBoxEx1.Text.TrimEnd(), e.QNoTextBox.Text, e.QuestionTypeComboBox.Text})
         e.Dispose()
-        ' After a deleted question the numbers have a gap: a found question numbered 3 sits at
-        ' position 2, and Next goes on to the one numbered 4.
+        ' After a deleted question the numbers have a gap: Previous from a new question goes to
+        ' the last, and a found question numbered 3 sits at position 2, Next going on to 4.
         Dim short1 As Integer = QuestionTypesClass.GetQuestionTypes(Ids("M"), "PHYSICS").Select("QuestionType='Short Answer Questions'")(0)("id")
         If QuestionsClass.GetQuestionNos(Ids("M"), Ids("C"), Ids("S"), Ids("Ch"), Ids("Mirrors"), short1).Rows.Count = 0 Then
             For Each text As String In {"Prism one", "Prism two", "Prism three"}
@@ -170,6 +170,8 @@ Public Class EditorTests
             QuestionsClass.Delete(QuestionsClass.GetQuestionNos(Ids("M"), Ids("C"), Ids("S"), Ids("Ch"), Ids("Mirrors"), short1).Rows(0)("QId"))
         End If
         e = Editor("Short Answer Questions")
+        e.PreviousButton.PerformClick()
+        Assert.Equal("Prism three", e.richTextBoxEx1.Text.TrimEnd())
         e.richTextBoxEx1.Text = "PRISM TWO"
         Answering(AddressOf e.btnSearch.PerformClick, answer:=Sub(f) Edit(CType(f, frmQSearch).pnlControls, CType(f, frmQSearch).lblQuestions, CType(f, frmQSearch).ContextMenuStrip1, 0))
         Assert.Equal({"Prism two", "1"}, {e.richTextBoxEx1.Text.TrimEnd(), e.QNoTextBox.Text})
