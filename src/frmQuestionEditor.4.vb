@@ -426,8 +426,8 @@ Partial Public Class frmQuestionEditor
         ' MaxQuestionNo counts existing rows plus one, for example 7 stored numbers give 8, and the
         ' text box shows that row position, as Find_Question reads it (MaxQNo's next number is
         ' larger after a deletion).
-        QNoTextBox.Text = myQuestionNosData.Rows.Count + 1
         MaxQuestionNo = myQuestionNosData.Rows.Count + 1
+        QNoTextBox.Text = MaxQuestionNo
         ' The find panel is usable only when MaxQNo reports more than one; the delete button is
         ' shown in both branches.
         If max > 1 Then
